@@ -1,0 +1,14 @@
+Imports Microsoft.Office.Interop
+
+Public Class GlobalVariablesOutlook
+
+    'Initial Global NamespaceOBJ , MailItem , MapiForlderOBJ & ApplicationObj
+    Public Shared ns As Microsoft.Office.Interop.Outlook.NameSpace = Nothing
+    Public Shared item As Microsoft.Office.Interop.Outlook.MailItem = Nothing
+    Public Shared containerFolder As Microsoft.Office.Interop.Outlook.MAPIFolder = Nothing
+    ''' <summary>
+    ''' Created when any shared member is first touched; if Outlook cannot start, that access throws
+    ''' TypeInitializationException.
+    ''' </summary>
+    Public Shared objOL As Outlook.Application = New Outlook.Application()
+End Class
