@@ -267,7 +267,7 @@ Public Class Frm_GlobalAdmin
 
         If uncheck_lust_checkbox = 0 Then
 
-            For Each item In LstVw_Coursurs.Items
+            For Each item As ListViewItem In LstVw_Coursurs.Items
 
                 uncheck_lust_checkbox = 1
 

@@ -8,7 +8,7 @@ Public Class Frm_admin
     Dim MaxNmbr As Integer
     Dim StdnProgress As New DataTable
     Dim StdnSentLogin As New DataTable
-    Dim body As String
+    Friend body As String
 
     Private Sub Frm_admin_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         MySqlConnection1.Open()
