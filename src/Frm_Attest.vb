@@ -10,7 +10,6 @@ Imports System.Drawing.Printing
 Public Class Frm_Attest
 
     Private myBmp As Bitmap
-    Public Declare Auto Function SendMessage Lib "user32" (ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As IntPtr, ByVal lParam As Integer) As Integer
 
     Private sqlAdapter As New Devart.Data.MySql.MySqlDataAdapter
     Private ClientData As New DataTable
@@ -110,12 +109,9 @@ Public Class Frm_Attest
         ' whatever part is visible.
         myBmp = New Bitmap(Panel2.DisplayRectangle.Width, Panel2.DisplayRectangle.Height)
         Dim objectGraphics As Graphics = Graphics.FromImage(myBmp)  ' dim to an Image
-        Dim DC As IntPtr = objectGraphics.GetHdc                     ' Get device context from the image
-        ' &H317 is WM_PRINT. The flags combine to 16+4+2+32 = 54, so the panel and all its child
-        ' labels and the stamp are painted into the bitmap, including the parts scrolled out of
-        ' view.
-        SendMessage(Panel2.Handle, &H317, DC, EDrawingOptions.PRF_CHILDREN Or EDrawingOptions.PRF_CLIENT Or EDrawingOptions.PRF_NONCLIENT Or EDrawingOptions.PRF_OWNED) 'Paint control to the image
-        objectGraphics.ReleaseHdc(DC)
+        ' The panel and all its child labels and the stamp are painted into the bitmap, including
+        ' the parts scrolled out of view.
+        DrawControl(Panel2, objectGraphics, Point.Empty) 'Paint control to the image
 
         SaveFileDialog1.Filter = "Jpg Image|*.jpg|Bmp Image|*.bmp|Png Image|*.png"
         SaveFileDialog1.FileName = "Untitled"
@@ -170,9 +166,7 @@ Public Class Frm_Attest
         Panel1.AutoScroll = False
         myBmp = New Bitmap(Panel2.DisplayRectangle.Width, Panel2.DisplayRectangle.Height)
         Dim objectGraphics As Graphics = Graphics.FromImage(myBmp)  ' dim to an Image
-        Dim DC As IntPtr = objectGraphics.GetHdc                     ' Get device context from the image
-        SendMessage(Panel1.Handle, &H317, DC, EDrawingOptions.PRF_CHILDREN Or EDrawingOptions.PRF_CLIENT Or EDrawingOptions.PRF_NONCLIENT Or EDrawingOptions.PRF_OWNED) ' Paint control to the image
-        objectGraphics.ReleaseHdc(DC)
+        DrawControl(Panel1, objectGraphics, Point.Empty) ' Paint control to the image
 
         Try
             PrintPreviewDialog1.Document = PrintDocument1

@@ -239,7 +239,7 @@ Public Class Frm_CreateAcc
                 Dim hide As Integer
                 hide = MsgBox("Afin de valider votre statut client en compte merci de:" & vbCrLf & "1. Télécharger et imprimer le contrat de prestation;" & vbCrLf & "2. Compléter celui-ci sans oublier d’apposer le tampon de votre entreprise en plus de votre signature;" & vbCrLf & "3. Retourner le contrat par courrier à l’adresse figurant dans le document" & vbCrLf & "Une fois le document réceptionné nous serons en mesure de vous confirmer votre statut client en compte et de vous communiquer vos identifiants.")
                 If hide = 1 Then
-                    System.Diagnostics.Process.Start("http://contracts.example/DOC/CONTRAT_FOAD_1.pdf")
+                    OpenWithDefault("http://contracts.example/DOC/CONTRAT_FOAD_1.pdf")
                 End If
 
             ElseIf Me.RdBtn_EnCompte.Visible = False And Me.RdBt_OneShot.Visible = False Then

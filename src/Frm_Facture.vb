@@ -20,10 +20,6 @@ Public Class Frm_Facture
 
     Private Sensitivity As Integer = 20
 
-    <DllImport("user32", EntryPoint:="SendMessage", CharSet:=CharSet.Auto, SetLastError:=True)> _
-    Public Shared Function SendMessage(ByVal hWnd As IntPtr, ByVal Msg As Integer, ByVal wParam As IntPtr, ByVal lParam As Integer) As Integer
-    End Function
-
     Private Sub Frm_Facture_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Load tous les clients cochés
         If FactureLoad = "All" Then
@@ -170,17 +166,10 @@ Public Class Frm_Facture
         myBmp = New Bitmap(Panel1.DisplayRectangle.Width, Panel1.DisplayRectangle.Height)
 
         Dim g As Graphics
-        Dim hdcBmp As IntPtr
 
         g = Graphics.FromImage(myBmp)
-        hdcBmp = g.GetHdc
-        ' &H317 is WM_PRINT. The flags are PRF_OWNED, PRF_CHILDREN, PRF_CLIENT and PRF_NONCLIENT
-        ' from EDrawingOptions, so the panel paints itself and every child label into the bitmap's
-        ' device context.
-        SendMessage(Panel1.Handle, &H317, hdcBmp, &H20 Or &H10 Or &H4 Or &H2)
-        ' The HDC has to be released before the bitmap is saved or drawn, so that the GDI drawing
-        ' is flushed into myBmp.
-        g.ReleaseHdc(hdcBmp)
+        ' The panel paints itself and every child label into the bitmap.
+        DrawControl(Panel1, g, Point.Empty)
 
         SaveFileDialog1.Filter = "Jpg Image|*.jpg|Bmp Image|*.bmp|Png Image|*.png"
         SaveFileDialog1.FileName = "Untitled"
@@ -227,12 +216,9 @@ Public Class Frm_Facture
         myBmp = New Bitmap(Panel1.DisplayRectangle.Width, Panel1.DisplayRectangle.Height)
 
         Dim g As Graphics
-        Dim hdcBmp As IntPtr
 
         g = Graphics.FromImage(myBmp)
-        hdcBmp = g.GetHdc
-        SendMessage(Panel1.Handle, &H317, hdcBmp, &H20 Or &H10 Or &H4 Or &H2)
-        g.ReleaseHdc(hdcBmp)
+        DrawControl(Panel1, g, Point.Empty)
 
         Try
 

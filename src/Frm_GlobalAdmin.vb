@@ -637,7 +637,7 @@ Public Class Frm_GlobalAdmin
     Sub MailTo(ByVal EmailAddress As String)
         Dim mailProcess As New Process
         mailProcess.StartInfo.FileName = "mailto:" & EmailAddress & "?subject=Identifiants formation en-ligne 11.2.6.2&body=" & body
-        mailProcess.Start()
+        OpenWithDefault(mailProcess.StartInfo.FileName)
     End Sub
 
     Function StrToHex(ByVal Data As String) As String

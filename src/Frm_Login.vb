@@ -154,7 +154,7 @@ Public Class Frm_Login
     Private Sub Btn_NewClient_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_NewClient.Click
 
         Dim newurl As String = "https://portal.example/inscription.html"
-        Process.Start(newurl)
+        OpenWithDefault(newurl)
         Me.Close()
 
 
@@ -175,7 +175,7 @@ Public Class Frm_Login
         If Response = 6 Then
 
             newurl = "https://portal.example/app/clientLearning.aspx?lang=fr-fr"
-            Process.Start(newurl)
+            OpenWithDefault(newurl)
             Me.Close()
 
 

@@ -35,20 +35,21 @@ Public Class Frm_SendEmail
 
     Finally
 
-      ' Release happens in Finally so the COM objects are freed on errors too.
-      If Not IsNothing(mail) Then
+      ' Release happens in Finally so the COM objects are freed on errors too; objects that are
+      ' not COM objects have nothing to release.
+      If Not IsNothing(mail) AndAlso Runtime.InteropServices.Marshal.IsComObject(mail) Then
         Runtime.InteropServices.Marshal.ReleaseComObject(mail)
       End If
 
-      If Not IsNothing(item) Then
+      If Not IsNothing(item) AndAlso Runtime.InteropServices.Marshal.IsComObject(item) Then
         Runtime.InteropServices.Marshal.ReleaseComObject(item)
       End If
 
-      If Not IsNothing(containerFolder) Then
+      If Not IsNothing(containerFolder) AndAlso Runtime.InteropServices.Marshal.IsComObject(containerFolder) Then
         Runtime.InteropServices.Marshal.ReleaseComObject(containerFolder)
       End If
 
-      If Not IsNothing(ns) Then
+      If Not IsNothing(ns) AndAlso Runtime.InteropServices.Marshal.IsComObject(ns) Then
         Runtime.InteropServices.Marshal.ReleaseComObject(ns)
       End If
 
@@ -178,7 +179,7 @@ Public Class Frm_SendEmail
     Try
 
       ' A failure to start the mail program returns False instead of raising.
-      Process.Start(sAddressToUse)
+      OpenWithDefault(sAddressToUse)
 
     Catch
 

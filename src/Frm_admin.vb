@@ -386,7 +386,7 @@ Public Class Frm_admin
         ' Assign the Process object a program
         proc.StartInfo.FileName = "mailto:" & EmailAddress & "?subject=Identifiants formation en-ligne 11.2.6.2&body=" & body
         ' Launch the object
-        proc.Start()
+        OpenWithDefault(proc.StartInfo.FileName)
 
     End Sub
     Public Function StrToHex(Data As String) As String

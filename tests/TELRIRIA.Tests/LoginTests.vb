@@ -1,0 +1,127 @@
+Imports TELRIRIA
+
+<Collection("Ui")>
+Public Class LoginTests
+
+    Public Sub New()
+        Db.Reset()
+    End Sub
+
+    ''' <summary>
+    ''' Opens the login window, answering the startup question with No, and logs in.
+    ''' </summary>
+    Private Sub LogIn(group As String, login As String, password As String)
+        Forms.Frm_Login.Show()
+        Forms.Frm_Login.CmbBx_Group.Text = group
+        Forms.Frm_Login.TxtBx_Login.Text = login
+        Forms.Frm_Login.TxtBx_Pass.Text = password
+        Forms.Frm_Login.Btn_Login.PerformClick()
+    End Sub
+
+    Private Shared Function Shown(item As ToolStripItem) As Boolean
+        Return CBool(Ui.Field(item, "visible"))
+    End Function
+
+    <Fact>
+    Public Sub StartupNoShowsOutlookMenusAndBuild()
+        Ui.Run(Sub()
+                   Forms.Frm_Login.Show()
+                   Assert.True(Forms.Frm_Login.Visible)
+                   Assert.Equal("Build number: " & FileVersionInfo.GetVersionInfo(GetType(Frm_Login).Assembly.Location).FileVersion, Forms.Frm_Login.Lbl_version.Text)
+                   Assert.Equal(1, GlobalVariables.OutlookOK)
+                   Assert.True(Shown(Forms.Frm_GlobalAdmin.ViaOutlookToolStripMenuItem))
+                   Assert.False(Shown(Forms.Frm_GlobalAdmin.AutreToolStripMenuItem))
+                   Assert.True(Shown(Forms.Frm_admin.OutlookToolStripMenuItem))
+                   Assert.False(Shown(Forms.Frm_admin.AutreToolStripMenuItem))
+                   Forms.Frm_Login.Close()
+               End Sub, DialogResult.No)
+        Assert.Contains("Est-ce que vous avez déjà reçu", Ui.Messages(0))
+    End Sub
+
+    <Fact>
+    Public Sub StartupYesOpensClientLearningAndCloses()
+        Dim launched = Opened.Watch()
+        Ui.Run(Sub()
+                   Forms.Frm_Login.Show()
+                   Assert.False(Forms.Frm_Login.Visible)
+               End Sub, DialogResult.Yes)
+        Assert.Equal("https://portal.example/app/clientLearning.aspx?lang=fr-fr", launched.Only())
+    End Sub
+
+    <Fact>
+    Public Sub AdministratorLoginOpensAdministrateurWithClientList()
+        Db.AddClient(5, "Alpha", validation:="")
+        Db.AddClient(6, "Beta", oneShot:="Oui", max:=20)
+        Db.AddClient(7, "Gamma")
+        Db.AddClient(8, "ADP UO/ENTITE : Delta")
+        Db.Exec("INSERT INTO Stdnts_SentLogin VALUES (6, 1, 'a@x.org'), (6, 2, 'b@x.org'), (7, 3, 'c@x.org')")
+        Db.Exec("INSERT INTO Client_InvoiceDay VALUES (2, 7, 'Gamma', @p0)", Date.Today.Day)
+        Ui.Run(Sub()
+                   LogIn("ADMINISTRATEUR", "telriria", "secret")
+                   Assert.Equal(2, GlobalVariables.globaladmin_id)
+                   Dim list = Forms.Frm_GlobalAdmin.LstVw_Coursurs
+                   Assert.True(Forms.Frm_GlobalAdmin.Visible)
+                   Assert.Equal(4, list.Items.Count)
+                   Dim row = Function(id As String) list.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = id)
+                   Assert.Equal(Color.Yellow, row("5").BackColor)
+                   Assert.Equal("illimité", row("5").SubItems(8).Text)
+                   Assert.Equal("20", row("6").SubItems(8).Text)
+                   Assert.Equal("2", row("6").SubItems(9).Text)
+                   Assert.Equal(Color.Red, row("7").BackColor)
+                   Assert.Equal("1", row("7").SubItems(9).Text)
+                   Assert.Equal(Color.Lavender, row("8").BackColor)
+                   Forms.Frm_GlobalAdmin.Close()
+               End Sub, DialogResult.No)
+    End Sub
+
+    <Fact>
+    Public Sub WrongOrEmptyCredentialsAreRefused()
+        Db.AddClient(5, "Alpha", login:="cli", password:="pw")
+        Ui.Run(Sub()
+                   LogIn("ADMINISTRATEUR", "telriria", "wrong")
+                   LogIn("ADMINISTRATEUR", "", "")
+                   LogIn("ACCES CORSUR", "cli", "nope")
+                   Assert.True(Forms.Frm_Login.Visible)
+                   Forms.Frm_Login.Close()
+               End Sub, DialogResult.No)
+        Assert.Equal({"Accès refusé", "Accès refusé", "Accès refusé"}, Ui.Messages.Skip(1))
+    End Sub
+
+    <Fact>
+    Public Sub ValidatedClientOpensItsSpaceAndAdpLosesInvoiceMenus()
+        Db.AddClient(5, "ADP UO/ENTITE : Alpha", login:="cli", password:="pw")
+        Ui.Run(Sub()
+                   LogIn("ACCES CORSUR", "cli", "pw")
+                   Assert.Equal(5, GlobalVariables.Client_ID)
+                   Assert.True(Forms.Frm_admin.Visible)
+                   Assert.False(Shown(Forms.Frm_admin.FacturesToolStripMenuItem))
+                   Assert.False(Shown(Forms.Frm_admin.RééditionJetonsToolStripMenuItem))
+                   Assert.Equal("yes", GlobalVariables.ADP)
+                   Forms.Frm_admin.Close()
+               End Sub, DialogResult.No)
+    End Sub
+
+    <Fact>
+    Public Sub UnvalidatedOrModifiedClientWaits()
+        Db.AddClient(5, "Alpha", login:="cli", password:="pw", validation:="")
+        Db.AddClient(6, "Beta", login:="cli2", password:="pw2", modif:="Oui")
+        Ui.Run(Sub()
+                   LogIn("ACCES CORSUR", "cli", "pw")
+                   LogIn("ACCES CORSUR", "cli2", "pw2")
+                   Assert.False(Forms.Frm_admin.Visible)
+               End Sub, DialogResult.No, DialogResult.OK, DialogResult.No)
+        Assert.Contains("veillez attendre la validation", Ui.Messages(1))
+        Assert.Contains("veillez attendre la validation", Ui.Messages(3))
+    End Sub
+
+    <Fact>
+    Public Sub NewClientOpensRegistrationAndCloses()
+        Dim launched = Opened.Watch()
+        Ui.Run(Sub()
+                   Forms.Frm_Login.Show()
+                   Forms.Frm_Login.Btn_NewClient.PerformClick()
+                   Assert.False(Forms.Frm_Login.Visible)
+               End Sub, DialogResult.No)
+        Assert.Equal("https://portal.example/inscription.html", launched.Only())
+    End Sub
+End Class
