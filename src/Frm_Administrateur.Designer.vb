@@ -147,7 +147,6 @@ Partial Class Frm_admin
         Me.SpltCnt_Admin.Panel2.Controls.Add(Me.CmbBx_AddStdnt)
         Me.SpltCnt_Admin.Panel2.Controls.Add(Me.Lbl_Number)
         Me.SpltCnt_Admin.Panel2.Controls.Add(Me.Lbl_add)
-        Me.SpltCnt_Admin.Panel2.Enabled = False
         Me.SpltCnt_Admin.Size = New System.Drawing.Size(625, 441)
         Me.SpltCnt_Admin.SplitterDistance = 458
         Me.SpltCnt_Admin.TabIndex = 2
@@ -170,11 +169,9 @@ Partial Class Frm_admin
         '
         'SeDeconnecterToolStripMenuItem
         '
-        Me.SeDeconnecterToolStripMenuItem.Enabled = False
         Me.SeDeconnecterToolStripMenuItem.Name = "SeDeconnecterToolStripMenuItem"
         Me.SeDeconnecterToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
         Me.SeDeconnecterToolStripMenuItem.Text = "Se deconnecter"
-        Me.SeDeconnecterToolStripMenuItem.Visible = False
         '
         'SauvegarderEnFormatCsvToolStripMenuItem
         '
@@ -184,11 +181,9 @@ Partial Class Frm_admin
         '
         'ConfigurationServeurSMTPToolStripMenuItem
         '
-        Me.ConfigurationServeurSMTPToolStripMenuItem.Enabled = False
         Me.ConfigurationServeurSMTPToolStripMenuItem.Name = "ConfigurationServeurSMTPToolStripMenuItem"
         Me.ConfigurationServeurSMTPToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
         Me.ConfigurationServeurSMTPToolStripMenuItem.Text = "Configuration serveur SMTP"
-        Me.ConfigurationServeurSMTPToolStripMenuItem.Visible = False
         '
         'StagiereToolStripMenuItem
         '
@@ -206,11 +201,9 @@ Partial Class Frm_admin
         'EmailToolStripMenuItem
         '
         Me.EmailToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.OutlookToolStripMenuItem, Me.SMTPPrivéToolStripMenuItem, Me.AutreToolStripMenuItem})
-        Me.EmailToolStripMenuItem.Enabled = False
         Me.EmailToolStripMenuItem.Name = "EmailToolStripMenuItem"
         Me.EmailToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.EmailToolStripMenuItem.Text = "Contacter stagiaire"
-        Me.EmailToolStripMenuItem.Visible = False
         '
         'OutlookToolStripMenuItem
         '
@@ -223,7 +216,6 @@ Partial Class Frm_admin
         Me.SMTPPrivéToolStripMenuItem.Name = "SMTPPrivéToolStripMenuItem"
         Me.SMTPPrivéToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
         Me.SMTPPrivéToolStripMenuItem.Text = "SMTP Privé"
-        Me.SMTPPrivéToolStripMenuItem.Visible = False
         '
         'AutreToolStripMenuItem
         '
@@ -235,44 +227,34 @@ Partial Class Frm_admin
         'GestionDeCompteToolStripMenuItem
         '
         Me.GestionDeCompteToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ChangerLeMotDePasseToolStripMenuItem, Me.LesInformationsDeBaseToolStripMenuItem})
-        Me.GestionDeCompteToolStripMenuItem.Enabled = False
         Me.GestionDeCompteToolStripMenuItem.Name = "GestionDeCompteToolStripMenuItem"
         Me.GestionDeCompteToolStripMenuItem.Size = New System.Drawing.Size(119, 20)
         Me.GestionDeCompteToolStripMenuItem.Text = "Gestion de compte"
-        Me.GestionDeCompteToolStripMenuItem.Visible = False
         '
         'ChangerLeMotDePasseToolStripMenuItem
         '
-        Me.ChangerLeMotDePasseToolStripMenuItem.Enabled = False
         Me.ChangerLeMotDePasseToolStripMenuItem.Name = "ChangerLeMotDePasseToolStripMenuItem"
         Me.ChangerLeMotDePasseToolStripMenuItem.Size = New System.Drawing.Size(205, 22)
         Me.ChangerLeMotDePasseToolStripMenuItem.Text = "Changer le mot de passe"
-        Me.ChangerLeMotDePasseToolStripMenuItem.Visible = False
         '
         'LesInformationsDeBaseToolStripMenuItem
         '
-        Me.LesInformationsDeBaseToolStripMenuItem.Enabled = False
         Me.LesInformationsDeBaseToolStripMenuItem.Name = "LesInformationsDeBaseToolStripMenuItem"
         Me.LesInformationsDeBaseToolStripMenuItem.Size = New System.Drawing.Size(205, 22)
         Me.LesInformationsDeBaseToolStripMenuItem.Text = "Les informations de base"
-        Me.LesInformationsDeBaseToolStripMenuItem.Visible = False
         '
         'AlledorToolStripMenuItem
         '
         Me.AlledorToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FacturesToolStripMenuItem, Me.HotLineALLEDORToolStripMenuItem, Me.RééditionJetonsToolStripMenuItem})
-        Me.AlledorToolStripMenuItem.Enabled = False
         Me.AlledorToolStripMenuItem.Name = "AlledorToolStripMenuItem"
         Me.AlledorToolStripMenuItem.Size = New System.Drawing.Size(110, 20)
         Me.AlledorToolStripMenuItem.Text = "Mes commandes"
-        Me.AlledorToolStripMenuItem.Visible = False
         '
         'FacturesToolStripMenuItem
         '
-        Me.FacturesToolStripMenuItem.Enabled = False
         Me.FacturesToolStripMenuItem.Name = "FacturesToolStripMenuItem"
         Me.FacturesToolStripMenuItem.Size = New System.Drawing.Size(205, 22)
         Me.FacturesToolStripMenuItem.Text = "Mes Bons de commande"
-        Me.FacturesToolStripMenuItem.Visible = False
         '
         'HotLineALLEDORToolStripMenuItem
         '
@@ -282,11 +264,9 @@ Partial Class Frm_admin
         '
         'RééditionJetonsToolStripMenuItem
         '
-        Me.RééditionJetonsToolStripMenuItem.Enabled = False
         Me.RééditionJetonsToolStripMenuItem.Name = "RééditionJetonsToolStripMenuItem"
         Me.RééditionJetonsToolStripMenuItem.Size = New System.Drawing.Size(205, 22)
         Me.RééditionJetonsToolStripMenuItem.Text = "Réédition Jetons"
-        Me.RééditionJetonsToolStripMenuItem.Visible = False
         '
         'TextBox1
         '
@@ -306,7 +286,6 @@ Partial Class Frm_admin
         'Bttn_AddStdnt
         '
         Me.Bttn_AddStdnt.Dock = System.Windows.Forms.DockStyle.Top
-        Me.Bttn_AddStdnt.Enabled = False
         Me.Bttn_AddStdnt.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.Bttn_AddStdnt.Font = New System.Drawing.Font("Segoe UI", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
         Me.Bttn_AddStdnt.ForeColor = System.Drawing.SystemColors.ControlLight
@@ -316,7 +295,6 @@ Partial Class Frm_admin
         Me.Bttn_AddStdnt.TabIndex = 3
         Me.Bttn_AddStdnt.Text = "Ajouter"
         Me.Bttn_AddStdnt.UseVisualStyleBackColor = True
-        Me.Bttn_AddStdnt.Visible = False
         '
         'Label1
         '
@@ -344,7 +322,6 @@ Partial Class Frm_admin
         '
         Me.CmbBx_AddStdnt.Dock = System.Windows.Forms.DockStyle.Top
         Me.CmbBx_AddStdnt.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
-        Me.CmbBx_AddStdnt.Enabled = False
         Me.CmbBx_AddStdnt.FlatStyle = System.Windows.Forms.FlatStyle.Flat
         Me.CmbBx_AddStdnt.Font = New System.Drawing.Font("Segoe UI", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(204, Byte))
         Me.CmbBx_AddStdnt.FormattingEnabled = True
@@ -352,7 +329,6 @@ Partial Class Frm_admin
         Me.CmbBx_AddStdnt.Name = "CmbBx_AddStdnt"
         Me.CmbBx_AddStdnt.Size = New System.Drawing.Size(163, 33)
         Me.CmbBx_AddStdnt.TabIndex = 2
-        Me.CmbBx_AddStdnt.Visible = False
         '
         'Lbl_Number
         '
@@ -365,7 +341,6 @@ Partial Class Frm_admin
         Me.Lbl_Number.Size = New System.Drawing.Size(175, 40)
         Me.Lbl_Number.TabIndex = 1
         Me.Lbl_Number.Text = "Sélectionnez la quantité" & vbCrLf & vbCrLf
-        Me.Lbl_Number.Visible = False
         '
         'Lbl_add
         '
@@ -378,7 +353,6 @@ Partial Class Frm_admin
         Me.Lbl_add.Size = New System.Drawing.Size(182, 46)
         Me.Lbl_add.TabIndex = 0
         Me.Lbl_add.Text = "Utilisation des jetons." & vbCrLf & vbCrLf
-        Me.Lbl_add.Visible = False
         '
         'MySqlConnection1
         '

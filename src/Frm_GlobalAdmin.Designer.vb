@@ -183,11 +183,9 @@ Partial Class Frm_GlobalAdmin
         '
         'SeDeconnecterToolStripMenuItem
         '
-        Me.SeDeconnecterToolStripMenuItem.Enabled = False
         Me.SeDeconnecterToolStripMenuItem.Name = "SeDeconnecterToolStripMenuItem"
         Me.SeDeconnecterToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
         Me.SeDeconnecterToolStripMenuItem.Text = "Se deconnecter"
-        Me.SeDeconnecterToolStripMenuItem.Visible = False
         '
         'SauvegarderEnFormatCsvToolStripMenuItem
         '
@@ -200,7 +198,6 @@ Partial Class Frm_GlobalAdmin
         Me.ConfigurationServeurSMTPToolStripMenuItem.Name = "ConfigurationServeurSMTPToolStripMenuItem"
         Me.ConfigurationServeurSMTPToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
         Me.ConfigurationServeurSMTPToolStripMenuItem.Text = "Configuration serveur SMTP"
-        Me.ConfigurationServeurSMTPToolStripMenuItem.Visible = False
         '
         'GestionDesClientsToolStripMenuItem
         '
@@ -220,7 +217,6 @@ Partial Class Frm_GlobalAdmin
         Me.AjouterUnClientToolStripMenuItem.Name = "AjouterUnClientToolStripMenuItem"
         Me.AjouterUnClientToolStripMenuItem.Size = New System.Drawing.Size(228, 22)
         Me.AjouterUnClientToolStripMenuItem.Text = "Ajouter un client"
-        Me.AjouterUnClientToolStripMenuItem.Visible = False
         '
         'SupprimerUnClientToolStripMenuItem
         '
@@ -239,7 +235,6 @@ Partial Class Frm_GlobalAdmin
         Me.ValidationDeContratPrépayéToolStripMenuItem.Name = "ValidationDeContratPrépayéToolStripMenuItem"
         Me.ValidationDeContratPrépayéToolStripMenuItem.Size = New System.Drawing.Size(228, 22)
         Me.ValidationDeContratPrépayéToolStripMenuItem.Text = "Validation de contrat prépayé"
-        Me.ValidationDeContratPrépayéToolStripMenuItem.Visible = False
         '
         'EnvoyerUnEmailToolStripMenuItem
         '
@@ -259,7 +254,6 @@ Partial Class Frm_GlobalAdmin
         Me.ViaSMTPPrivéToolStripMenuItem.Name = "ViaSMTPPrivéToolStripMenuItem"
         Me.ViaSMTPPrivéToolStripMenuItem.Size = New System.Drawing.Size(170, 22)
         Me.ViaSMTPPrivéToolStripMenuItem.Text = "SMTP privé"
-        Me.ViaSMTPPrivéToolStripMenuItem.Visible = False
         '
         'AutreToolStripMenuItem
         '
@@ -285,7 +279,6 @@ Partial Class Frm_GlobalAdmin
         Me.ChangerLePrixToolStripMenuItem.Name = "ChangerLePrixToolStripMenuItem"
         Me.ChangerLePrixToolStripMenuItem.Size = New System.Drawing.Size(223, 22)
         Me.ChangerLePrixToolStripMenuItem.Text = "Changer le prix"
-        Me.ChangerLePrixToolStripMenuItem.Visible = False
         '
         'CalendrierDesPaiementsToolStripMenuItem
         '
@@ -317,7 +310,6 @@ Partial Class Frm_GlobalAdmin
         Me.PrixDeBaseToolStripMenuItem.Name = "PrixDeBaseToolStripMenuItem"
         Me.PrixDeBaseToolStripMenuItem.Size = New System.Drawing.Size(204, 22)
         Me.PrixDeBaseToolStripMenuItem.Text = "Prix de base"
-        Me.PrixDeBaseToolStripMenuItem.Visible = False
         '
         'MySqlConnection1
         '

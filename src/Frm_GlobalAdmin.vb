@@ -392,7 +392,7 @@ Public Class Frm_GlobalAdmin
                 MyCordReader2.Read()
                 If MyCordReader2.HasRows Then
 
-                    If LstVw_Coursurs.Items(ii).SubItems(8).Text = "" Then
+                    If LstVw_Coursurs.Items(ii).SubItems(8).Text = "" Or LstVw_Coursurs.Items(ii).SubItems(8).Text = "illimité" Then
                         sum = 0
                     Else
                         sum = dt3.Rows(0).Item("price") * CInt(LstVw_Coursurs.Items(ii).SubItems(8).Text)

@@ -102,25 +102,34 @@ Namespace Devart.Data.MySql
         End Function
     End Class
 
+    ''' <summary>
+    ''' Holds all the rows of its query, read at once, so the connection is free for the next
+    ''' command whether or not the reader is closed.
+    ''' </summary>
     Public Class MySqlDataReader
-        Private ReadOnly Inner As MySqlConnector.MySqlDataReader
+        Private ReadOnly Rows As Integer
+        Private Position As Integer
 
         Friend Sub New(inner As MySqlConnector.MySqlDataReader)
-            Me.Inner = inner
+            Using inner
+                Do While inner.Read()
+                    Rows += 1
+                Loop
+            End Using
         End Sub
 
         Public ReadOnly Property HasRows As Boolean
             Get
-                Return Inner.HasRows
+                Return Rows > 0
             End Get
         End Property
 
         Public Function Read() As Boolean
-            Return Inner.Read()
+            Position += 1
+            Return Position <= Rows
         End Function
 
         Public Sub Close()
-            Inner.Close()
         End Sub
     End Class
 

@@ -7,17 +7,6 @@ Public Class LoginTests
         Db.Reset()
     End Sub
 
-    ''' <summary>
-    ''' Opens the login window, answering the startup question with No, and logs in.
-    ''' </summary>
-    Private Sub LogIn(group As String, login As String, password As String)
-        Forms.Frm_Login.Show()
-        Forms.Frm_Login.CmbBx_Group.Text = group
-        Forms.Frm_Login.TxtBx_Login.Text = login
-        Forms.Frm_Login.TxtBx_Pass.Text = password
-        Forms.Frm_Login.Btn_Login.PerformClick()
-    End Sub
-
     Private Shared Function Shown(item As ToolStripItem) As Boolean
         Return CBool(Ui.Field(item, "visible"))
     End Function

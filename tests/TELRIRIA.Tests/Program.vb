@@ -1,5 +1,6 @@
 ''' <summary>
-''' The program's own default form instances, as the program reaches them on the forms' thread.
+''' The program's own default form instances, as the program reaches them on the forms' thread,
+''' and the steps every job starts with.
 ''' </summary>
 Public Module Program
     Friend ReadOnly Property Forms As Global.TELRIRIA.My.MyProject.MyForms
@@ -7,4 +8,32 @@ Public Module Program
             Return Global.TELRIRIA.My.MyProject.Forms
         End Get
     End Property
+
+    ''' <summary>
+    ''' Opens the login window (its startup question takes the next answer, No in the tests)
+    ''' and logs in.
+    ''' </summary>
+    Public Sub LogIn(group As String, login As String, password As String)
+        Forms.Frm_Login.Show()
+        Forms.Frm_Login.CmbBx_Group.Text = group
+        Forms.Frm_Login.TxtBx_Login.Text = login
+        Forms.Frm_Login.TxtBx_Pass.Text = password
+        Forms.Frm_Login.Btn_Login.PerformClick()
+    End Sub
+
+    ''' <summary>
+    ''' Checks the row whose first column is id.
+    ''' </summary>
+    Public Function Check(list As ListView, id As String) As ListViewItem
+        Dim row = list.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = id)
+        row.Checked = True
+        Return row
+    End Function
+
+    ''' <summary>
+    ''' Answers the program's own dialog form: fills it, then clicks its button.
+    ''' </summary>
+    Public Function Fill(Of T As Form)(fillIn As Action(Of T)) As Action(Of Form)
+        Return Sub(dialog) fillIn(CType(dialog, T))
+    End Function
 End Module

@@ -8,6 +8,7 @@ Imports System.Threading
 Public NotInheritable Class Ui
     Private Shared Host As Control
     Private Shared ReadOnly Answers As New Queue(Of Object)
+    Private Shared ReadOnly Busy As New HashSet(Of Form)
     ''' <summary>
     ''' The texts of the message boxes answered, oldest first.
     ''' </summary>
@@ -37,7 +38,8 @@ Public NotInheritable Class Ui
 
     ''' <summary>
     ''' Runs the action on the forms' thread; the answers given are used in order, for message
-    ''' boxes a DialogResult, for a file dialog the path to choose.
+    ''' boxes a DialogResult, for a file dialog the path to choose, for the program's own dialogs
+    ''' an Action(Of Form) that fills and closes them.
     ''' </summary>
     Public Shared Sub Run(action As Action, ParamArray answersInOrder As Object())
         Dim failure As Exception = Nothing
@@ -69,9 +71,13 @@ Public NotInheritable Class Ui
         Return Nothing
     End Function
 
+    ''' <summary>
+    ''' Answers each open dialog with the next answer. The answer runs after this tick, so that a
+    ''' dialog it opens in turn is answered too.
+    ''' </summary>
     Private Shared Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each dialog As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            If Not dialog.Modal OrElse Not dialog.Visible Then Continue For
+            If Not dialog.Modal OrElse Not dialog.Visible OrElse Busy.Contains(dialog) Then Continue For
             Dim preview = TryCast(dialog, PrintPreviewDialog)?.PrintPreviewControl
             If preview IsNot Nothing Then
                 Dim pages = CType(Field(preview, "page_infos"), Array)
@@ -79,21 +85,29 @@ Public NotInheritable Class Ui
                 Previews.Add(pages.Length)
             End If
             Dim answer = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
-            Select Case dialog.GetType().Name
-                Case "MessageBoxForm"
-                    Messages.Add(CStr(Field(dialog, "msgbox_text"))) : Console.Error.WriteLine("MSG: " & Messages.Last())
-                    dialog.DialogResult = CType(answer, DialogResult)
-                Case "DialogForm"
-                    Dim fileDialog = Field(dialog, "owner")
-                    If TypeOf answer Is String Then
-                        CType(Field(fileDialog, "fileNameComboBox"), ComboBox).Text = CStr(answer)
-                        CType(Field(fileDialog, "openSaveButton"), Button).PerformClick()
-                    Else
-                        dialog.DialogResult = CType(answer, DialogResult)
-                    End If
-                Case Else
-                    dialog.DialogResult = CType(answer, DialogResult)
-            End Select
+            Busy.Add(dialog)
+            Host.BeginInvoke(Sub()
+                                 Try
+                                     Reply(dialog, answer)
+                                 Finally
+                                     Busy.Remove(dialog)
+                                 End Try
+                             End Sub)
         Next
+    End Sub
+
+    Private Shared Sub Reply(dialog As Form, answer As Object)
+        If TypeOf answer Is Action(Of Form) Then
+            CType(answer, Action(Of Form))(dialog)
+        ElseIf dialog.GetType().Name = "MessageBoxForm" Then
+            Messages.Add(CStr(Field(dialog, "msgbox_text"))) : Console.Error.WriteLine("MSG: " & Messages.Last())
+            dialog.DialogResult = CType(answer, DialogResult)
+        ElseIf TypeOf answer Is String Then
+            Dim fileDialog = Field(dialog, "owner")
+            CType(Field(fileDialog, "fileNameComboBox"), ComboBox).Text = CStr(answer)
+            CType(Field(fileDialog, "openSaveButton"), Button).PerformClick()
+        Else
+            dialog.DialogResult = CType(answer, DialogResult)
+        End If
     End Sub
 End Class
