@@ -15,7 +15,7 @@ Public Class Frm_AddPrice
 
             GlobalVariables.StandartPrice = Convert.ToDouble(TempTxtBx)
 
-            Me.Visible = False
+            Me.Close()
 
         Else
 

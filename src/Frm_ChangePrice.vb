@@ -112,7 +112,7 @@ Public Class Frm_ChangePrice
                                 sql_cmd.Parameters.AddWithValue("globaladmin_id", dttbl.Rows(0)("globaladmin_id"))
                                 sql_cmd.Parameters.AddWithValue("corsur_id", dttbl.Rows(0)("corsur_id"))
                                 sql_cmd.Parameters.AddWithValue("compagny", dttbl.Rows(0)("compagny"))
-                                sql_cmd.Parameters.AddWithValue("price", new_price)
+                                sql_cmd.Parameters.AddWithValue("price", CStr(new_price))
                                 sql_cmd.Parameters.AddWithValue("change_date", DateTime.Now.ToString("yyyy-MM-dd"))
                                 sql_cmd.ExecuteNonQuery()
                             Else
@@ -123,7 +123,7 @@ Public Class Frm_ChangePrice
                                 sql_cmd.CommandText = SqlUpdate
                                 sql_cmd.Connection = MySqlConnection1
                                 sql_cmd.Parameters.Clear()
-                                sql_cmd.Parameters.AddWithValue("price", new_price)
+                                sql_cmd.Parameters.AddWithValue("price", CStr(new_price))
                                 sql_cmd.Parameters.AddWithValue("corsur_id", dttbl.Rows(0)("corsur_id"))
                                 sql_cmd.Parameters.AddWithValue("change_date", date_modif.ToString("yyyy-MM-dd"))
                                 sql_cmd.ExecuteNonQuery()
