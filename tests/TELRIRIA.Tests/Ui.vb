@@ -61,6 +61,14 @@ Public NotInheritable Class Ui
         If failure IsNot Nothing Then Runtime.ExceptionServices.ExceptionDispatchInfo.Capture(failure).Throw()
     End Sub
 
+    ''' <summary>
+    ''' Raises Activated as a window manager does when the user brings the form forward; the
+    ''' tests' display has no window manager.
+    ''' </summary>
+    Public Shared Sub Activate(form As Form)
+        GetType(Form).GetMethod("OnActivated", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {EventArgs.Empty})
+    End Sub
+
     Friend Shared Function Field(owner As Object, name As String) As Object
         Dim t = owner.GetType()
         Do Until t Is Nothing
