@@ -325,6 +325,7 @@ Public Class Frm_admin
 
         For a = 0 To LstVw_Users.Items.Count - 1
             If LstVw_Users.Items(a).Checked = True Then
+                Student_ID = LstVw_Users.Items(a).Text
                 HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", LstVw_Users.Items(a).SubItems(1).Text & " " & LstVw_Users.Items(a).SubItems(2).Text)
                 HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", LstVw_Users.Items(a).SubItems(4).Text)
                 HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", (LstVw_Users.Items(a).SubItems(5).Text))

@@ -12,17 +12,6 @@ Public Class AdminTests
         Return Forms.Frm_GlobalAdmin.LstVw_Coursurs.Items.Cast(Of ListViewItem).SingleOrDefault(Function(i) i.Text = id)
     End Function
 
-    ''' <summary>
-    ''' Logs administrator 2 in, runs the job in the Administrateur window, then closes it.
-    ''' </summary>
-    Private Shared Sub AsAdministrator(job As Action, ParamArray answers As Object())
-        Ui.Run(Sub()
-                   LogIn("ADMINISTRATEUR", "telriria", "secret")
-                   job()
-                   If Forms.Frm_GlobalAdmin.Visible Then Forms.Frm_GlobalAdmin.Close()
-               End Sub, {CObj(DialogResult.No)}.Concat(answers).ToArray())
-    End Sub
-
     <Fact>
     Public Sub AddClientGeneratesCredentialsPriceAndMail()
         Dim mail As String = Nothing

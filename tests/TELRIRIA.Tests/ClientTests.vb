@@ -15,22 +15,6 @@ Public Class ClientTests
         Return Forms.Frm_admin.LstVw_Users.Items.Cast(Of ListViewItem).SingleOrDefault(Function(i) i.Text = id)
     End Function
 
-    ''' <summary>
-    ''' Starts the program afresh, logs client 5 in, runs the job in its Espace d'administration,
-    ''' then closes what is open.
-    ''' </summary>
-    Friend Shared Sub AsClient(job As Action, ParamArray answers As Object())
-        Ui.Run(Sub()
-                   GlobalVariables.globaladmin_id = 0
-                   GlobalVariables.ADP = Nothing
-                   LogIn("ACCES CORSUR", "cli", "pw")
-                   job()
-                   For Each open In Application.OpenForms.Cast(Of Form).ToArray()
-                       open.Close()
-                   Next
-               End Sub, {CObj(DialogResult.No)}.Concat(answers).ToArray())
-    End Sub
-
     <Fact>
     Public Sub StudentListShowsScoresAndSentLogins()
         AsClient(Sub()

@@ -12,16 +12,6 @@ Public Class OrdersTests
                 "(2, 5, 3, 'Alpha', '12,5', '2026-03-10'), (2, 6, 4, 'Beta', '40', '2026-04-02')")
     End Sub
 
-    Private Shared Sub AsAdministrator(job As Action, ParamArray answers As Object())
-        Ui.Run(Sub()
-                   LogIn("ADMINISTRATEUR", "telriria", "secret")
-                   job()
-                   For Each open In Application.OpenForms.Cast(Of Form).ToArray()
-                       open.Close()
-                   Next
-               End Sub, {CObj(DialogResult.No)}.Concat(answers).ToArray())
-    End Sub
-
     ''' <summary>
     ''' Mes bons de commande, then Générer une facture for invoice 3.
     ''' </summary>

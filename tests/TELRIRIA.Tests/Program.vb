@@ -22,6 +22,34 @@ Public Module Program
     End Sub
 
     ''' <summary>
+    ''' Logs administrator 2 in, runs the job in the Administrateur window, then closes what is
+    ''' open. The startup question is answered No; the answers given follow.
+    ''' </summary>
+    Public Sub AsAdministrator(job As Action, ParamArray answers As Object())
+        Session("ADMINISTRATEUR", "telriria", "secret", job, answers)
+    End Sub
+
+    ''' <summary>
+    ''' Starts the program afresh, logs client 5 (cli / pw) in and runs the job in its Espace
+    ''' d'administration, as AsAdministrator does.
+    ''' </summary>
+    Public Sub AsClient(job As Action, ParamArray answers As Object())
+        Session("ACCES CORSUR", "cli", "pw", job, answers)
+    End Sub
+
+    Private Sub Session(group As String, user As String, pass As String, job As Action, answers As Object())
+        Ui.Run(Sub()
+                   Global.TELRIRIA.GlobalVariables.globaladmin_id = 0
+                   Global.TELRIRIA.GlobalVariables.ADP = Nothing
+                   LogIn(group, user, pass)
+                   job()
+                   For Each open In Application.OpenForms.Cast(Of Form).ToArray()
+                       open.Close()
+                   Next
+               End Sub, {CObj(DialogResult.No)}.Concat(answers).ToArray())
+    End Sub
+
+    ''' <summary>
     ''' Checks the row whose first column is id.
     ''' </summary>
     Public Function Check(list As ListView, id As String) As ListViewItem
