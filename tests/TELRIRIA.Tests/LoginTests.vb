@@ -113,4 +113,73 @@ Public Class LoginTests
                End Sub, DialogResult.No)
         Assert.Equal("https://portal.example/inscription.html", launched.Only())
     End Sub
+
+    <Fact>
+    Public Sub NewVersionIsDownloadedStartedAndLoginCloses()
+        Db.Exec("UPDATE Version SET version='99.0.0.0'")
+        Dim build = IO.File.ReadAllBytes("/usr/lib/mono/4.5/gacutil.exe")
+        Dim target = Path.GetDirectoryName(GetType(Frm_Login).Assembly.Location) & "\FOAD TELRIRIA.exe"
+        Dim server As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        server.Start()
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("127.0.0.1", CType(server.LocalEndpoint, Net.IPEndPoint).Port)
+        Dim requested As Threading.Tasks.Task(Of String) = Threading.Tasks.Task.Run(
+            Function()
+                Using client = server.AcceptTcpClient(), stream = client.GetStream(), reader As New StreamReader(stream)
+                    Dim requestLine = reader.ReadLine()
+                    Do Until reader.ReadLine() = ""
+                    Loop
+                    Dim head = Text.Encoding.ASCII.GetBytes("HTTP/1.0 200 OK" & vbCrLf & "Content-Length: " & build.Length & vbCrLf & vbCrLf)
+                    stream.Write(head, 0, head.Length)
+                    stream.Write(build, 0, build.Length)
+                    Return requestLine
+                End Using
+            End Function)
+        Try
+            Ui.Run(Sub()
+                       Forms.Frm_Login.Show()
+                       Assert.False(Forms.Frm_Login.Visible)
+                   End Sub, DialogResult.No)
+            Assert.Equal("GET http://updates.example/DOC/FOAD%20TELRIRIA.exe HTTP/1.1", requested.Result)
+            Assert.Equal(build, IO.File.ReadAllBytes(target))
+            Assert.Equal("Mise à jour du logiciel. Veuillez patienter.", Ui.Messages(1))
+        Finally
+            server.Stop()
+            Net.WebRequest.DefaultWebProxy = Nothing
+            IO.File.Delete(target)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FormsThatNothingOpensOpen()
+        Ui.Run(Sub()
+                   For Each f As Form In {Forms.CGV, Forms.Frm_CreateAcc, Forms.Frm_AddAccHelp_EnCompte, Forms.Frm_AccAddHelp_OneShot, Forms.MyspaceWeb, Forms.Frm_Help}
+                       f.Show()
+                       Assert.True(f.Visible)
+                       f.Close()
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub PrepaidRegistrationIsRecordedAndInvoiced()
+        Db.AddClient(5, "Alpha")
+        Ui.Run(Sub()
+                   Dim f = Forms.Frm_CreateAcc
+                   f.Show()
+                   f.RdBt_OneShot.Checked = True
+                   f.TxtBx_compagny.Text = "Gamma"
+                   f.TxtBx_ville.Text = "Nantes"
+                   f.TxtBx_zip.Text = "44000"
+                   f.TxtBx_adress.Text = "3 quai"
+                   f.TxtBx_contact.Text = "Paul"
+                   f.TxtBx_tel.Text = "02 00 00 00 00"
+                   f.TxtBx_email.Text = "gamma@example.org"
+                   f.TxtBx_max.Text = "4"
+                   f.Btn_Create.PerformClick()
+                   Assert.Equal("40", Forms.Frm_Facture.lbl_total.Text)
+                   Forms.Frm_Facture.Close()
+               End Sub, DialogResult.Yes, DialogResult.OK)
+        Assert.Equal({2, "Gamma", 4, "Oui", ""}, Db.Rows("SELECT globaladmin_id, compagny, max, one_shot, validation FROM Client_login WHERE corsur_id=6")(0).ItemArray)
+        Assert.Equal({1, 4}, Db.Rows("SELECT facture_id, jeton FROM Client_Jet WHERE corsur_id=6")(0).ItemArray)
+    End Sub
 End Class

@@ -108,7 +108,7 @@ Public NotInheritable Class Ui
         If TypeOf answer Is Action(Of Form) Then
             CType(answer, Action(Of Form))(dialog)
         ElseIf dialog.GetType().Name = "MessageBoxForm" Then
-            Messages.Add(CStr(Field(dialog, "msgbox_text"))) : Console.Error.WriteLine("MSG: " & Messages.Last())
+            Messages.Add(CStr(Field(dialog, "msgbox_text")))
             dialog.DialogResult = CType(answer, DialogResult)
         ElseIf TypeOf answer Is String Then
             Dim fileDialog = Field(dialog, "owner")
