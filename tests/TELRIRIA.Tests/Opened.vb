@@ -1,5 +1,5 @@
 ''' <summary>
-''' What the program handed to the desktop's opener (tests/bin/xdg-open), one line each.
+''' What the program handed to the desktop's opener (tests/desktop/xdg-open), one line each.
 ''' </summary>
 Public NotInheritable Class Opened
     Private ReadOnly File As String
