@@ -3,7 +3,6 @@ Imports Devart.Data.MySql.MySqlConnection
 Imports Devart.Data.MySql.MySqlDataAdapter
 Imports Devart.Data.MySql.MySqlCommand
 Imports Devart.Data.MySql.MySqlException
-Imports System.Runtime.InteropServices
 Imports Devart.Data.MySql.MySqlDataReader
 Imports System.Drawing.Printing
 
@@ -16,15 +15,6 @@ Public Class Frm_Attest
     Private ClientStartData As New DataTable
     Private cmd As New Devart.Data.MySql.MySqlCommand
     Private Sensitivity As Integer = 20
-
-    Private Enum EDrawingOptions As Integer
-        PRF_CHECKVISIBLE = 1
-        PRF_NONCLIENT = 2
-        PRF_CLIENT = 4
-        PRF_ERASEBKGND = 8
-        PRF_CHILDREN = 16
-        PRF_OWNED = 32
-    End Enum
 
     Private Sub Frm_Attest_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         Try

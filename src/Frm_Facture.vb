@@ -1,5 +1,4 @@
 Imports Devart.Data.MySql
-Imports System.Runtime.InteropServices
 Imports System.Drawing.Imaging
 Public Class Frm_Facture
     Dim myBmp As Bitmap
