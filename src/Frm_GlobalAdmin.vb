@@ -20,6 +20,7 @@ Public Class Frm_GlobalAdmin
     Private Sub AjouterUnClientToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AjouterUnClientToolStripMenuItem.Click
         GetCoursurPass()
         MySqlConnection1.Open()
+        ReadStartPrice()
         Dim ssql As String
 
         ssql = "INSERT INTO Client_Price ( globaladmin_id, corsur_id, compagny, price, change_date ) VALUES ( :globaladmin_id, :corsur_id, '', :price, :change_date )"
@@ -427,7 +428,20 @@ Public Class Frm_GlobalAdmin
 
 #End Region
 
+    ''' <summary>
+    ''' Reads this administrator's base price from Start_Price into StandartPrice.
+    ''' </summary>
+    Private Sub ReadStartPrice()
+        Dim dt As New DataTable
+        Dim command As New MySqlCommand("SELECT prix_base FROM Start_Price where globaladmin_id=:globaladmin_id", MySqlConnection1)
+        command.Parameters.AddWithValue("globaladmin_id", CStr(globaladmin_id))
+        Dim adapter As New MySqlDataAdapter With {.SelectCommand = command}
+        adapter.Fill(dt)
+        If dt.Rows.Count > 0 Then StandartPrice = CDbl(dt.Rows(0)(0))
+    End Sub
+
     Private Sub PrixDeBaseToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles PrixDeBaseToolStripMenuItem.Click
+        ReadStartPrice()
         Frm_AddPrice.ShowDialog()
 
         If MySqlConnection1.State = ConnectionState.Closed Then

@@ -63,7 +63,7 @@ Public Class Frm_Login
 
                 Dtr2 = cmd.ExecuteReader
                 Dtr2.Read()
-                If Dtr2.HasRows = True Then
+                If Dtr2.HasRows = True AndAlso Not IsDBNull(dt.Rows(0).Item(0)) Then
 
 
                     Client_ID = dt.Rows(0).Item(0)

@@ -329,6 +329,7 @@ Public Class Frm_admin
                 HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", LstVw_Users.Items(a).SubItems(1).Text & " " & LstVw_Users.Items(a).SubItems(2).Text)
                 HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", LstVw_Users.Items(a).SubItems(4).Text)
                 HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", (LstVw_Users.Items(a).SubItems(5).Text))
+                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "кого", "Stagiaire")
             End If
         Next
 

@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft Outlook and its interop assembly, which cannot run here: a plain mail
 ' store with only the members that TELRIRIA calls. Mails are built from the template's text and
 ' saved as text files in the folder named by TELRIRIA_OUTLOOK_DIR (by default Outlook/Inbox in
-' the user's local application data). Without this assembly the program sees no Outlook.
+' the user's local application data). With TELRIRIA_NO_OUTLOOK set to any value, Outlook cannot
+' start, as on a machine where Outlook is not installed.
 Imports System.IO
 Imports System.Runtime.InteropServices
 Imports System.Windows.Forms
@@ -13,6 +14,15 @@ Namespace Microsoft.Office.Interop.Outlook
 
     <ProgId("Outlook.Application")>
     Public Class Application
+        ''' <summary>
+        ''' Without Outlook installed, creating it fails with REGDB_E_CLASSNOTREG.
+        ''' </summary>
+        Public Sub New()
+            If Not String.IsNullOrEmpty(Environment.GetEnvironmentVariable("TELRIRIA_NO_OUTLOOK")) Then
+                Throw New COMException("Outlook.Application is not registered.", -2147221164)
+            End If
+        End Sub
+
         Public Function GetNamespace(type As String) As [NameSpace]
             Return New [NameSpace]()
         End Function
@@ -49,7 +59,6 @@ Namespace Microsoft.Office.Interop.Outlook
         Public Property HTMLBody As String
         Public ReadOnly Property Recipients As New Recipients()
         Friend Property Folder As MAPIFolder
-        ''' <summary>
         Private SavedPath As String
 
         Public Function Move(destFldr As MAPIFolder) As Object

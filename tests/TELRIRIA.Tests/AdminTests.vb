@@ -6,6 +6,7 @@ Public Class AdminTests
         Db.Reset()
         Db.AddClient(5, "Alpha", login:="alogin", password:="apass")
         Db.AddClient(6, "Beta", oneShot:="Oui", max:=20)
+        GlobalVariables.StandartPrice = 0
     End Sub
 
     Private Shared Function Row(id As String) As ListViewItem
@@ -15,8 +16,8 @@ Public Class AdminTests
     <Fact>
     Public Sub AddClientGeneratesCredentialsPriceAndMail()
         Dim mail As String = Nothing
+        Db.Exec("UPDATE Start_Price SET prix_base='12,5'")
         AsAdministrator(Sub()
-                            GlobalVariables.StandartPrice = 12.5
                             Forms.Frm_GlobalAdmin.AjouterUnClientToolStripMenuItem.PerformClick()
                             Assert.NotNull(Row("7"))
                             mail = Forms.Frm_SendEmail.RTxtBx_PassCoursur.Text
@@ -107,10 +108,13 @@ Public Class AdminTests
     Public Sub BasePriceRefusesNonNumbers()
         AsAdministrator(Sub()
                             Forms.Frm_GlobalAdmin.PrixDeBaseToolStripMenuItem.PerformClick()
+                            Assert.Equal("10", Db.Rows("SELECT prix_base FROM Start_Price WHERE globaladmin_id=2")(0)(0))
+                            Forms.Frm_GlobalAdmin.PrixDeBaseToolStripMenuItem.PerformClick()
                             Assert.Equal(8.5, GlobalVariables.StandartPrice)
                             Forms.Frm_GlobalAdmin.PrixDeBaseToolStripMenuItem.PerformClick()
                             Assert.Equal(8.5, GlobalVariables.StandartPrice)
                         End Sub,
+                        Fill(Of Frm_AddPrice)(Sub(f) f.Bttn_Cancel.PerformClick()),
                         Fill(Of Frm_AddPrice)(Sub(f)
                                                    f.TxtBx_AddPrice.Text = "8.5"
                                                    f.Bttn_Valider.PerformClick()

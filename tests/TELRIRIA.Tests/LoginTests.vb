@@ -64,6 +64,21 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub AdministratorFirstLoginOnEmptyDatabaseAddsClientOne()
+        Ui.Run(Sub()
+                   GlobalVariables.Client_ID = 0
+                   LogIn("ADMINISTRATEUR", "telriria", "secret")
+                   Assert.True(Forms.Frm_GlobalAdmin.Visible)
+                   Forms.Frm_GlobalAdmin.AjouterUnClientToolStripMenuItem.PerformClick()
+                   Assert.Equal("1", Forms.Frm_GlobalAdmin.LstVw_Coursurs.Items.Cast(Of ListViewItem).Single().Text)
+                   For Each open In Application.OpenForms.Cast(Of Form).ToArray()
+                       open.Close()
+                   Next
+               End Sub, DialogResult.No)
+        Assert.Single(Ui.Messages)
+    End Sub
+
+    <Fact>
     Public Sub WrongOrEmptyCredentialsAreRefused()
         Db.AddClient(5, "Alpha", login:="cli", password:="pw")
         Ui.Run(Sub()

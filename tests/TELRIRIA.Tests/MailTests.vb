@@ -30,6 +30,19 @@ Public Class MailTests
         Return String.Concat(text.Select(Function(c) "%" & Conversion.Hex(AscW(c))))
     End Function
 
+    ''' <summary>
+    ''' Runs a session on a machine without Outlook: the login window finds none and shows the
+    ''' "Autre" menus.
+    ''' </summary>
+    Private Shared Sub WithoutOutlook(session As Action)
+        Environment.SetEnvironmentVariable("TELRIRIA_NO_OUTLOOK", "1")
+        Try
+            session()
+        Finally
+            Environment.SetEnvironmentVariable("TELRIRIA_NO_OUTLOOK", Nothing)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub OutlookMailToClient()
         AsAdministrator(Sub()
@@ -84,10 +97,12 @@ Public Class MailTests
     <Fact>
     Public Sub MailtoToClient()
         Dim launched = Opened.Watch()
-        AsAdministrator(Sub()
-                            Check(Forms.Frm_GlobalAdmin.LstVw_Coursurs, "6")
-                            Forms.Frm_GlobalAdmin.AutreToolStripMenuItem.PerformClick()
-                        End Sub)
+        WithoutOutlook(Sub() AsAdministrator(Sub()
+                                                 Assert.Equal(0, GlobalVariables.OutlookOK)
+                                                 Assert.True(CBool(Ui.Field(Forms.Frm_GlobalAdmin.AutreToolStripMenuItem, "visible")))
+                                                 Check(Forms.Frm_GlobalAdmin.LstVw_Coursurs, "6")
+                                                 Forms.Frm_GlobalAdmin.AutreToolStripMenuItem.PerformClick()
+                                             End Sub))
         Dim link = launched.Only()
         Assert.StartsWith("mailto:" & Hex("client6@example.org") & "?subject=Identifiants formation en-ligne 11.2.6.2&body=Bonjour " & Hex("Contact 6"), link)
         Assert.Contains("Identifiant : " & Hex("blogin"), link)
@@ -97,15 +112,15 @@ Public Class MailTests
     <Fact>
     Public Sub MailtoToStudentWithoutOutlook()
         Dim launched = Opened.Watch()
-        AsClient(Sub()
-                     GlobalVariables.OutlookOK = 0
-                     Check(Forms.Frm_admin.LstVw_Users, "12")
-                     Forms.Frm_admin.AutreToolStripMenuItem.PerformClick()
-                     Forms.Frm_DestEmail.TxtBx_DestEmail.Text = "libre@example.org"
-                     Forms.Frm_DestEmail.Btn_Ok.PerformClick()
-                     Assert.True(Forms.Frm_SendMailAutre.Visible)
-                     Assert.Equal("libre@example.org", Forms.Frm_admin.LstVw_Users.Items.Cast(Of ListViewItem).Single(Function(i) i.Text = "12").SubItems(8).Text)
-                 End Sub)
+        WithoutOutlook(Sub() AsClient(Sub()
+                                          Assert.True(CBool(Ui.Field(Forms.Frm_admin.AutreToolStripMenuItem, "visible")))
+                                          Check(Forms.Frm_admin.LstVw_Users, "12")
+                                          Forms.Frm_admin.AutreToolStripMenuItem.PerformClick()
+                                          Forms.Frm_DestEmail.TxtBx_DestEmail.Text = "libre@example.org"
+                                          Forms.Frm_DestEmail.Btn_Ok.PerformClick()
+                                          Assert.True(Forms.Frm_SendMailAutre.Visible)
+                                      End Sub))
+        Assert.Equal("libre@example.org", Db.Rows("SELECT sent FROM Stdnts_SentLogin WHERE corsur_id=5 AND student_id=12")(0)(0))
         Dim link = launched.Only()
         Assert.StartsWith("mailto:" & Hex("libre@example.org") & "?subject=Identifiants formation en-ligne 11.2.6.2&body=", link)
         Assert.Contains("Identifiant : " & Hex("logLibre"), link)
@@ -158,6 +173,8 @@ Public Class MailTests
                      Check(Forms.Frm_admin.LstVw_Users, "12")
                      Forms.Frm_admin.SMTPPrivéToolStripMenuItem.PerformClick()
                      Assert.Contains("Mot de passe : pwLibre1", Forms.Frm_SendEmail.RTxtBx_PassCoursur.Text)
+                     Assert.Contains("en qualité de Stagiaire", Forms.Frm_SendEmail.RTxtBx_PassCoursur.Text)
+                     Assert.DoesNotContain("кого", Forms.Frm_SendEmail.RTxtBx_PassCoursur.Text)
                      Forms.Frm_SendEmail.TxtBx_sTo.Text = "libre@example.org"
                      Forms.Frm_SendEmail.Btn_send.PerformClick()
                      Assert.True(Forms.Frm_SendEmail.Visible)
