@@ -242,7 +242,7 @@ Public Class Frm_Login
 
         Try
             OutlookOK = 1
-            Dim outApp As Object = CreateObject("Outlook.Application")
+            objOL = CreateObject("Outlook.Application")
             Frm_GlobalAdmin.ViaOutlookToolStripMenuItem.Visible = True
             Frm_GlobalAdmin.AutreToolStripMenuItem.Visible = False
             Frm_admin.OutlookToolStripMenuItem.Visible = True

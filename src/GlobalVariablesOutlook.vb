@@ -7,8 +7,7 @@ Public Class GlobalVariablesOutlook
     Public Shared item As Microsoft.Office.Interop.Outlook.MailItem = Nothing
     Public Shared containerFolder As Microsoft.Office.Interop.Outlook.MAPIFolder = Nothing
     ''' <summary>
-    ''' Created when any shared member is first touched; if Outlook cannot start, that access throws
-    ''' TypeInitializationException.
+    ''' Created by Frm_Login.OutlookInstalledCheck when Outlook starts.
     ''' </summary>
-    Public Shared objOL As Outlook.Application = New Outlook.Application()
+    Public Shared objOL As Outlook.Application
 End Class

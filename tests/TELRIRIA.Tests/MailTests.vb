@@ -31,17 +31,36 @@ Public Class MailTests
     End Function
 
     ''' <summary>
-    ''' Runs a session on a machine without Outlook: the login window finds none and shows the
-    ''' "Autre" menus.
+    ''' Runs a session in a fresh start of the program on a machine without Outlook: the login
+    ''' window finds none and shows the "Autre" menus.
     ''' </summary>
     Private Shared Sub WithoutOutlook(session As Action)
         Environment.SetEnvironmentVariable("TELRIRIA_NO_OUTLOOK", "1")
+        Dim program = AppDomain.CreateDomain("Without Outlook", Nothing, AppDomain.CurrentDomain.SetupInformation)
+        Dim remote As New RemoteSession With {.Job = session}
         Try
-            session()
+            program.DoCallBack(AddressOf remote.Run)
         Finally
+            AppDomain.Unload(program)
             Environment.SetEnvironmentVariable("TELRIRIA_NO_OUTLOOK", Nothing)
         End Try
     End Sub
+
+    ''' <summary>
+    ''' A session run in another application domain; what fails there comes back as text.
+    ''' </summary>
+    <Serializable>
+    Private Class RemoteSession
+        Public Job As Action
+
+        Public Sub Run()
+            Try
+                Job()
+            Catch failure As Exception
+                Throw New Exception(failure.ToString())
+            End Try
+        End Sub
+    End Class
 
     <Fact>
     Public Sub OutlookMailToClient()
@@ -95,7 +114,7 @@ Public Class MailTests
     End Sub
 
     <Fact>
-    Public Sub MailtoToClient()
+    Public Sub MailtoToClientWithoutOutlook()
         Dim launched = Opened.Watch()
         WithoutOutlook(Sub() AsAdministrator(Sub()
                                                  Assert.Equal(0, GlobalVariables.OutlookOK)
