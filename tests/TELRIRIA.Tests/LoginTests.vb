@@ -65,16 +65,12 @@ Public Class LoginTests
 
     <Fact>
     Public Sub AdministratorFirstLoginOnEmptyDatabaseAddsClientOne()
-        Ui.Run(Sub()
-                   GlobalVariables.Client_ID = 0
-                   LogIn("ADMINISTRATEUR", "telriria", "secret")
-                   Assert.True(Forms.Frm_GlobalAdmin.Visible)
-                   Forms.Frm_GlobalAdmin.AjouterUnClientToolStripMenuItem.PerformClick()
-                   Assert.Equal("1", Forms.Frm_GlobalAdmin.LstVw_Coursurs.Items.Cast(Of ListViewItem).Single().Text)
-                   For Each open In Application.OpenForms.Cast(Of Form).ToArray()
-                       open.Close()
-                   Next
-               End Sub, DialogResult.No)
+        GlobalVariables.Client_ID = 0
+        AsAdministrator(Sub()
+                            Assert.True(Forms.Frm_GlobalAdmin.Visible)
+                            Forms.Frm_GlobalAdmin.AjouterUnClientToolStripMenuItem.PerformClick()
+                            Assert.Equal("1", Forms.Frm_GlobalAdmin.LstVw_Coursurs.Items.Cast(Of ListViewItem).Single().Text)
+                        End Sub)
         Assert.Single(Ui.Messages)
     End Sub
 
