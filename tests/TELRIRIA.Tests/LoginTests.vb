@@ -7,10 +7,6 @@ Public Class LoginTests
         Db.Reset()
     End Sub
 
-    Private Shared Function Shown(item As ToolStripItem) As Boolean
-        Return CBool(Ui.Field(item, "visible"))
-    End Function
-
     <Fact>
     Public Sub StartupNoShowsOutlookMenusAndBuild()
         Ui.Run(Sub()

@@ -118,7 +118,7 @@ Public Class MailTests
         Dim launched = Opened.Watch()
         WithoutOutlook(Sub() AsAdministrator(Sub()
                                                  Assert.Equal(0, GlobalVariables.OutlookOK)
-                                                 Assert.True(CBool(Ui.Field(Forms.Frm_GlobalAdmin.AutreToolStripMenuItem, "visible")))
+                                                 Assert.True(Shown(Forms.Frm_GlobalAdmin.AutreToolStripMenuItem))
                                                  Check(Forms.Frm_GlobalAdmin.LstVw_Coursurs, "6")
                                                  Forms.Frm_GlobalAdmin.AutreToolStripMenuItem.PerformClick()
                                              End Sub))
@@ -132,7 +132,7 @@ Public Class MailTests
     Public Sub MailtoToStudentWithoutOutlook()
         Dim launched = Opened.Watch()
         WithoutOutlook(Sub() AsClient(Sub()
-                                          Assert.True(CBool(Ui.Field(Forms.Frm_admin.AutreToolStripMenuItem, "visible")))
+                                          Assert.True(Shown(Forms.Frm_admin.AutreToolStripMenuItem))
                                           Check(Forms.Frm_admin.LstVw_Users, "12")
                                           Forms.Frm_admin.AutreToolStripMenuItem.PerformClick()
                                           Forms.Frm_DestEmail.TxtBx_DestEmail.Text = "libre@example.org"

@@ -59,6 +59,13 @@ Public Module Program
     End Function
 
     ''' <summary>
+    ''' Whether the menu item itself is set visible, whatever its menu's state.
+    ''' </summary>
+    Public Function Shown(item As ToolStripItem) As Boolean
+        Return CBool(Ui.Field(item, "visible"))
+    End Function
+
+    ''' <summary>
     ''' Answers the program's own dialog form: fills it, then clicks its button.
     ''' </summary>
     Public Function Fill(Of T As Form)(fillIn As Action(Of T)) As Action(Of Form)
