@@ -5,7 +5,7 @@ Public Class Frm_AddJet
         Dim Newjet As Integer
 
         If (TxtBx_AddJet.Text <> "") Then
-            Newjet = CInt(TxtBx_AddJet.Text)
+            Integer.TryParse(TxtBx_AddJet.Text, Newjet)
         Else
             Newjet = 0
         End If

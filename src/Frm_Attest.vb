@@ -50,9 +50,8 @@ Public Class Frm_Attest
             reader3.Read()
             reader3.Close()
             If ClientData.Rows.Count > 0 Then
-                ' CDate reads this string in the current culture, so whether 4 or 11 is the month
-                ' depends on the machine's regional settings.
-                Dim UEDatetime As DateTime = CDate("4/11/2015")
+                ' The 4th of November 2015, whatever the machine's regional settings.
+                Dim UEDatetime As DateTime = New DateTime(2015, 11, 4)
                 Dim datet3 As DateTime = DateTime.Parse(ClientData.Rows(0)(5).ToString)
                 ' The label shows only when the progress date is strictly later than the cutoff.
                 If (datet3 > UEDatetime) Then
@@ -120,6 +119,7 @@ Public Class Frm_Attest
         SaveFileDialog1.Dispose()
         objectGraphics.Dispose()
         objectGraphics = Nothing
+        myBmp.Dispose()
         myBmp = Nothing
     End Sub
 
@@ -156,7 +156,7 @@ Public Class Frm_Attest
         Panel1.AutoScroll = False
         myBmp = New Bitmap(Panel2.DisplayRectangle.Width, Panel2.DisplayRectangle.Height)
         Dim objectGraphics As Graphics = Graphics.FromImage(myBmp)  ' dim to an Image
-        DrawControl(Panel1, objectGraphics, Point.Empty) ' Paint control to the image
+        DrawControl(Panel2, objectGraphics, Point.Empty) ' Paint control to the image
 
         Try
             PrintPreviewDialog1.Document = PrintDocument1
@@ -166,6 +166,7 @@ Public Class Frm_Attest
         End Try
         objectGraphics.Dispose()
         objectGraphics = Nothing
+        myBmp.Dispose()
         myBmp = Nothing
         Panel1.AutoScroll = True
     End Sub

@@ -27,6 +27,7 @@ Public Class Frm_ChangePass
                 MsgBox("Votre mot de passe a été modifié. Veuillez vous reconnecter.")
                 Frm_GlobalAdmin.Close()
             End If
+            Dim NbAdminRows As Integer = NbRows
             sqlReq = "UPDATE Client_login SET password=:newpass where login=:login and password=:pass"
             With cmd
                 .CommandText = sqlReq
@@ -36,6 +37,10 @@ Public Class Frm_ChangePass
             If NbRows > 0 Then
                 MsgBox("Votre mot de passe a été modifié. Veuillez vous reconnecter.")
                 Frm_admin.Close()
+            End If
+            If NbAdminRows + NbRows = 0 Then
+                MsgBox("Login ou mot de passe incorrect.")
+                Return
             End If
             
         Catch ex As Exception

@@ -8,7 +8,7 @@ Public Class Frm_ChangePrice
         If MySqlConnection1.State = ConnectionState.Closed Then
             MySqlConnection1.Open()
         End If
-        Dim sql As String = "SELECT * from(SELECT * from Client_Price where globaladmin_id=:globaladmin_id ORDER BY change_date DESC) as inv GROUP BY corsur_id;"
+        Dim sql As String = "SELECT * from Client_Price p where globaladmin_id=:globaladmin_id and change_date=(SELECT MAX(change_date) from Client_Price where corsur_id=p.corsur_id) GROUP BY corsur_id;"
         Dim data_apdter As New MySqlDataAdapter
         Dim sql_cmd As New MySqlCommand
 
@@ -79,7 +79,7 @@ Public Class Frm_ChangePrice
                             MySqlConnection1.Open()
                         End If
                         'SELECT DATA
-                        Dim sql As String = "SELECT * from(SELECT * from Client_Price where corsur_id=:corsur_id ORDER BY change_date DESC) as inv GROUP BY corsur_id;"
+                        Dim sql As String = "SELECT * from Client_Price where corsur_id=:corsur_id ORDER BY change_date DESC LIMIT 1;"
                         Dim data_apdter As New MySqlDataAdapter
                         Dim sql_cmd As New MySqlCommand
 
@@ -223,6 +223,7 @@ Public Class Frm_ChangePrice
                     li.Checked = False
                 End If
             Next
+            uncheck_lust_checkbox = 0
         End If
     End Sub
 End Class

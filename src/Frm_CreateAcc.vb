@@ -125,7 +125,7 @@ Public Class Frm_CreateAcc
 
                 If Not IsDBNull(dt2.Rows(0)(0)) Then
                     num2 = dt2.Rows(0)(0)
-                Else : num2 = 1
+                Else : num2 = 0
                 End If
 
                 reader2.Close()

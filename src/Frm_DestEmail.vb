@@ -151,6 +151,7 @@ Public Class Frm_DestEmail
 
             End If
             Frm_admin.LoadPeople()
+            MySqlConnection1.Close()
 
             Frm_SendMailAutre.Show()
             Me.Close()

@@ -189,6 +189,7 @@ Public Class Frm_Facture
         g.Dispose()
         g = Nothing
 
+        myBmp.Dispose()
         myBmp = Nothing
     End Sub
 
@@ -229,6 +230,7 @@ Public Class Frm_Facture
         g.Dispose()
         g = Nothing
 
+        myBmp.Dispose()
         myBmp = Nothing
     End Sub
 

@@ -84,6 +84,7 @@ Public Class Frm_Factures
                     it.Checked = False
                 End If
             Next
+            uncheck_lust_checkbox = 0
         End If
     End Sub
 End Class

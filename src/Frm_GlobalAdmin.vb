@@ -276,6 +276,7 @@ Public Class Frm_GlobalAdmin
                     item.Checked = False
                 End If
             Next
+            uncheck_lust_checkbox = 0
         End If
     End Sub
 #End Region
@@ -369,6 +370,7 @@ Public Class Frm_GlobalAdmin
                 MyCordReader3.Read()
                 If MyCordReader3.HasRows Then
                     If Not IsDBNull(dt4.Rows.Item(0).Item(0)) Then
+                        MySqlConnection1.Close()
                         Exit Sub
                     Else
                         facture_id_2 = 1
@@ -380,7 +382,7 @@ Public Class Frm_GlobalAdmin
                 Dim myCommand3 As New MySqlCommand
                 Dim adapter3 As New MySqlDataAdapter
 
-                ssql2 = "SELECT * from(SELECT * from Client_Price where corsur_id=:corsur_id ORDER BY change_date DESC) as inv GROUP BY corsur_id;"
+                ssql2 = "SELECT * from Client_Price where corsur_id=:corsur_id ORDER BY change_date DESC LIMIT 1;"
                 myCommand3.Connection = MySqlConnection1
                 myCommand3.CommandText = ssql2
                 myCommand3.Parameters.AddWithValue("corsur_id", LstVw_Coursurs.Items(ii).Text)
@@ -681,7 +683,7 @@ Public Class Frm_GlobalAdmin
                 Client_ID = LstVw_Coursurs.Items(i).Text
                 MySqlConnection1.Open()
 
-                ssql = "SELECT * FROM Facture_Admin where corsur_id=:corsur_id ORDER BY generation_date ASC;"
+                ssql = "SELECT * FROM Facture_Admin where corsur_id=:corsur_id ORDER BY generation_date DESC;"
 
                 Dim dt As New DataTable
                 Dim myCommand As New MySqlCommand
@@ -919,6 +921,7 @@ Public Class Frm_GlobalAdmin
 
         Next
         LoadCoursur()
+        MySqlConnection1.Close()
     End Sub
 
     Private Function UsedJetNumb(ByVal clientid As String) As Integer

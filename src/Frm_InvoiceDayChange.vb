@@ -2,7 +2,8 @@ Public Class Frm_InvoiceDayChange
 
     Private Sub Btn_InvoiceDayOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_InvoiceDayOk.Click
 
-        ' The list holds only 1 to 31, but with nothing picked CInt throws on the empty text.
+        ' The list holds only 1 to 31; with nothing picked, nothing changes.
+        If CmbBx_InvoiceDay.Text = "" Then Exit Sub
         InvoiceDayCHange = CInt(CmbBx_InvoiceDay.Text)
 
         MySqlConnection1.Open()

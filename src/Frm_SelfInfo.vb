@@ -4,7 +4,7 @@ Public Class Frm_SelfInfo
     Dim ClientData As New DataTable
     Dim cmd As New MySqlCommand
 
-    Private Sub Frm_SelfInfo_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub Frm_SelfInfo_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         If MySqlConnection1.State = ConnectionState.Closed Then MySqlConnection1.Open()
         ClientData.Clear()
 
@@ -25,7 +25,7 @@ Public Class Frm_SelfInfo
                 For Each C As Control _
                 In Me.Controls
                     If C.GetType Is GetType(TextBox) Then
-                        C.Text = ClientData.Rows(0)(indx)
+                        C.Text = ClientData.Rows(0)(indx).ToString
                         indx -= 1
                     End If
                 Next
@@ -74,6 +74,8 @@ Public Class Frm_SelfInfo
                 MsgBox("Record is not Updated")
                 MySqlConnection1.Close()
             End If
+        Else
+            MySqlConnection1.Close()
         End If
     End Sub
 

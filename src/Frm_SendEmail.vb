@@ -107,6 +107,7 @@ Public Class Frm_SendEmail
     ' The list is refreshed after the database write but before sending, so it shows the address
     ' even if sending then fails.
     Frm_admin.LoadPeople()
+    MySqlConnection1.Close()
 
     ' Any SendType other than "SMTP" or "MailTO" sends nothing, although the address is already
     ' recorded.
@@ -115,7 +116,7 @@ Public Class Frm_SendEmail
     End If
 
     If SendType = "MailTO" Then
-      MailToEmail(TxtBx_sTo.Text())
+      If Not MailToEmail(TxtBx_sTo.Text()) Then MsgBox("Votre message n'a pas pu être envoyé. Veuillez réessayer.", MsgBoxStyle.Critical)
     End If
 
   End Sub
@@ -169,16 +170,16 @@ Public Class Frm_SendEmail
     End If
 
     If TxtBx_Object.Text <> "" Then
-      sAddressToUse = sAddressToUse & "?subject=" & TxtBx_Object.Text
+      sAddressToUse = sAddressToUse & "?subject=" & Uri.EscapeDataString(TxtBx_Object.Text)
     End If
 
     If RTxtBx_PassCoursur.Text <> "" Then
-      sAddressToUse = sAddressToUse & IIf(TxtBx_Object.Text = "", "?", "&") & "body=" & RTxtBx_PassCoursur.Text
+      sAddressToUse = sAddressToUse & IIf(TxtBx_Object.Text = "", "?", "&") & "body=" & Uri.EscapeDataString(RTxtBx_PassCoursur.Text)
     End If
 
     Try
 
-      ' A failure to start the mail program returns False instead of raising.
+      ' A failure to start the mail program returns False instead of raising; the caller reports it.
       OpenWithDefault(sAddressToUse)
 
     Catch

@@ -136,6 +136,7 @@ Public Class Frm_admin
 
         Next
 
+        MySqlConnection1.Close()
     End Sub
 
     Public Sub CreateAllDataTables()

@@ -23,6 +23,7 @@ Public Class MyspaceWeb
 
             Frm_Login.Show()
             Me.Close()
+            Exit Sub
         End If
         count += 1
         If wbspace.Url.ToString = "https://training-portal.example/app/" Then

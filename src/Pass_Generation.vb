@@ -90,28 +90,10 @@ Module Pass_Generation
                 leftGroupsOrder(i) = i
             Next i
 
-            ' Because we cannot use the default randomizer, which is based on the
-            ' current time (it will produce the same "random" number within a
-            ' second), we will use a random number generator to seed the
-            ' randomizer.
-
-            ' Use a 4-byte array to fill it with random bytes and convert it then
-            ' to an integer value.
-            Dim randomBytes() As Byte = New Byte((4) - 1) {}
-
-            ' Generate 4 random bytes.
+            ' Every draw comes from the cryptographic generator, so no seed can lead back to the
+            ' password.
             Dim rng As New RNGCryptoServiceProvider()
-            rng.GetBytes(randomBytes)
-
-            ' Convert 4 bytes into a 32-bit integer value.
-            Dim seed As Integer = _
-              ((randomBytes(0) And &H7F) << 24 Or _
-               randomBytes(1) << 16 Or _
-               randomBytes(2) << 8 Or _
-               randomBytes(3))
-
-            ' Now, this is real randomization.
-            Dim randomizer As New Random(seed)
+            Dim randomizer As New CryptoRandom(rng)
 
             ' This array will hold password characters.
             Dim password() As Char = Nothing
@@ -225,6 +207,28 @@ Module Pass_Generation
             Return New String(password)
         End Function
 #End Region
+
+        ''' <summary>
+        ''' Random whose every sample comes from a cryptographic generator.
+        ''' </summary>
+        Private Class CryptoRandom
+            Inherits Random
+
+            Private ReadOnly Source As RandomNumberGenerator
+
+            Public Sub New(ByVal source As RandomNumberGenerator)
+                Me.Source = source
+            End Sub
+
+            ''' <summary>
+            ''' 53 random bits as a value from 0 up to, not including, 1.
+            ''' </summary>
+            Protected Overrides Function Sample() As Double
+                Dim bytes(7) As Byte
+                Source.GetBytes(bytes)
+                Return (BitConverter.ToUInt64(bytes, 0) >> 11) / 9007199254740992.0
+            End Function
+        End Class
     End Class
     ''' <summary>
     ''' Returns True when the value is already any student's login or password. A candidate is

@@ -14,14 +14,14 @@ Module SaveToCsv
         If sfdSaveTo.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Dim columnHeaders() As String = (From ch In lv.Columns
                                              Let header = DirectCast(ch, ColumnHeader)
-                                             Select header.Text).ToArray
+                                             Select CsvField(header.Text)).ToArray
             ' SubItems starts with the item's own text, so each row lines up with the first
             ' column.
             Dim items As String()() = (From item In lv.Items
                                        Let lvi = DirectCast(item, ListViewItem)
                                        Select (From subitem In lvi.SubItems
                                                Let si = DirectCast(subitem, ListViewItem.ListViewSubItem)
-                                               Select si.Text).ToArray).ToArray
+                                               Select CsvField(si.Text)).ToArray).ToArray
             Dim csv As String = String.Join(",", columnHeaders) + Environment.NewLine
             For Each line() As String In items
                 csv += String.Join(",", line) + Environment.NewLine
@@ -32,5 +32,15 @@ Module SaveToCsv
             ' Overwrites any existing file at the chosen path.
             System.IO.File.WriteAllText(sfdSaveTo.FileName, csv)
         End If
+        sfdSaveTo.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' A value as one CSV field: quoted, with its quotes doubled, when it holds a comma, a quote or
+    ''' a line break.
+    ''' </summary>
+    Private Function CsvField(ByVal text As String) As String
+        If text.IndexOfAny({","c, """"c, ControlChars.Cr, ControlChars.Lf}) < 0 Then Return text
+        Return """" & text.Replace("""", """""") & """"
+    End Function
 End Module

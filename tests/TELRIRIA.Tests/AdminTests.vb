@@ -75,7 +75,9 @@ Public Class AdminTests
         AsAdministrator(Sub()
                             Check(Forms.Frm_GlobalAdmin.LstVw_Coursurs, "6")
                             Forms.Frm_GlobalAdmin.ValidationDeContratPrépayéToolStripMenuItem.PerformClick()
+                            Check(Forms.Frm_GlobalAdmin.LstVw_Coursurs, "6")
                             Forms.Frm_GlobalAdmin.ValidationDeContratPrépayéToolStripMenuItem.PerformClick()
+                            Assert.Equal(ConnectionState.Closed, Forms.Frm_GlobalAdmin.MySqlConnection1.State)
                             Check(Forms.Frm_GlobalAdmin.LstVw_Coursurs, "5")
                             Forms.Frm_GlobalAdmin.ValidationDeContratPrépayéToolStripMenuItem.PerformClick()
                         End Sub)
@@ -99,6 +101,7 @@ Public Class AdminTests
                             Assert.Equal("5", Forms.Frm_Facture.lbl_total.Text)
                             Forms.Frm_Facture.Close()
                             Assert.Equal("0", Row("5").SubItems(9).Text)
+                            Assert.Equal(ConnectionState.Closed, Forms.Frm_GlobalAdmin.MySqlConnection1.State)
                         End Sub)
         Assert.Equal({5, "Alpha", 2}, Db.Rows("SELECT facture_id, compagny, jeton FROM Client_Jet WHERE corsur_id=5 AND facture_id=5")(0).ItemArray)
         Assert.Equal("5", Db.Rows("SELECT total_price FROM Facture_Admin WHERE facture_id=5")(0)(0))
@@ -134,23 +137,28 @@ Public Class AdminTests
         AsAdministrator(Sub()
                             Forms.Frm_GlobalAdmin.ChangerLeMotDePasseToolStripMenuItem.PerformClick()
                             Forms.Frm_ChangePass.txtbx_ChngLogin.Text = "telriria"
-                            Forms.Frm_ChangePass.txtbx_ChngPass.Text = "secret"
+                            Forms.Frm_ChangePass.txtbx_ChngPass.Text = "faux"
                             Forms.Frm_ChangePass.txtbx_ChngNewPass.Text = "nouveau"
+                            Forms.Frm_ChangePass.Btn_ChngPass.PerformClick()
+                            Assert.Equal("Login ou mot de passe incorrect.", Ui.Messages.Last())
+                            Assert.True(Forms.Frm_ChangePass.Visible And Forms.Frm_GlobalAdmin.Visible)
+                            Forms.Frm_ChangePass.txtbx_ChngPass.Text = "secret"
                             Forms.Frm_ChangePass.Btn_ChngPass.PerformClick()
                             Assert.False(Forms.Frm_GlobalAdmin.Visible)
                             Assert.True(Forms.Frm_Login.Visible)
                             Forms.Frm_Login.Close()
-                        End Sub, DialogResult.Yes, DialogResult.OK, DialogResult.OK, DialogResult.No)
+                        End Sub, DialogResult.Yes, DialogResult.OK, DialogResult.OK, DialogResult.OK, DialogResult.No)
         Assert.Equal("nouveau", Db.Rows("SELECT pass FROM ADMINISTRATEUR WHERE globaladmin_id=2")(0)(0))
     End Sub
 
     <Fact>
     Public Sub ClientListToCsv()
         Dim file = Path.Combine(Path.GetTempPath(), "clients-" & Guid.NewGuid().ToString() & ".csv")
+        Db.Exec("UPDATE Client_login SET compagny='Alpha, Fils' WHERE corsur_id=5")
         AsAdministrator(Sub() Forms.Frm_GlobalAdmin.SauvegarderEnFormatCsvToolStripMenuItem.PerformClick(), file)
         Dim lines = IO.File.ReadAllLines(file)
         Assert.Equal(3, lines.Length)
-        Assert.StartsWith("5,Alpha,Lyon,69001,", lines.Single(Function(l) l.StartsWith("5,")))
+        Assert.StartsWith("5,""Alpha, Fils"",Lyon,69001,", lines.Single(Function(l) l.StartsWith("5,")))
         Assert.Contains(",20,0,,,Oui,Oui,", lines.Single(Function(l) l.StartsWith("6,")))
     End Sub
 

@@ -33,6 +33,7 @@ Public Class ClientTests
                      Forms.Frm_admin.Bttn_AddStdnt.PerformClick()
                      Assert.Equal(5, Forms.Frm_admin.LstVw_Users.Items.Count)
                      Assert.Equal(5, Forms.Frm_admin.CmbBx_AddStdnt.Items.Count)
+                     Assert.Equal(ConnectionState.Closed, Forms.Frm_admin.MySqlConnection1.State)
                  End Sub)
         Assert.Equal(5, Db.Rows("SELECT rest FROM Client_login WHERE corsur_id=5")(0)(0))
         Dim added = Db.Rows("SELECT stdnt_login, stdnt_password FROM Students_Datas WHERE student_id > 13")
@@ -132,9 +133,9 @@ Public Class ClientTests
         AsClient(Sub()
                      Forms.Frm_admin.LesInformationsDeBaseToolStripMenuItem.PerformClick()
                      Dim f = Forms.Frm_SelfInfo
-                     Ui.Activate(f)
                      Assert.Equal({"Alpha", "Lyon", "client5@example.org"}, {f.TextBox1.Text, f.TextBox2.Text, f.TextBox7.Text})
                      f.TextBox2.Text = "Marseille"
+                     Ui.Activate(f)
                      f.btn_edit.PerformClick()
                      Assert.True(Forms.Frm_Login.Visible)
                  End Sub, DialogResult.OK, DialogResult.OK, DialogResult.No)
@@ -150,12 +151,18 @@ Public Class ClientTests
 
     <Fact>
     Public Sub HotLineOpensEmptyMail()
+        Dim launched = Opened.Watch()
         AsClient(Sub()
                      Forms.Frm_admin.HotLineALLEDORToolStripMenuItem.PerformClick()
                      Assert.True(Forms.Frm_SendEmail.RTxtBx_HotLine.Visible)
                      Assert.False(Forms.Frm_SendEmail.RTxtBx_PassCoursur.Visible)
                      Assert.Equal("", Forms.Frm_SendEmail.RTxtBx_HotLine.Text & Forms.Frm_SendEmail.TxtBx_sTo.Text)
+                     GlobalVariables.SendType = "MailTO"
+                     Forms.Frm_SendEmail.TxtBx_sTo.Text = "support@example.org"
+                     Forms.Frm_SendEmail.TxtBx_Object.Text = "Question & devis"
+                     Forms.Frm_SendEmail.Btn_send.PerformClick()
                  End Sub)
+        Assert.StartsWith("mailto:support@example.org?subject=Question%20%26%20devis&body=", launched.Only())
     End Sub
 
     <Fact>

@@ -98,6 +98,8 @@ Public Class OrdersTests
                             Forms.Frm_GlobalAdmin.CalendrierDesPaiementsToolStripMenuItem.PerformClick()
                             Check(Forms.Frm_InvoiceDayTable.LstVw_InvoiceDay, "5")
                             Forms.Frm_InvoiceDayTable.ChangerLeJourDeRappelToolStripMenuItem.PerformClick()
+                            Forms.Frm_InvoiceDayChange.Btn_InvoiceDayOk.PerformClick()
+                            Assert.True(Forms.Frm_InvoiceDayChange.Visible)
                             Forms.Frm_InvoiceDayChange.CmbBx_InvoiceDay.Text = "15"
                             Forms.Frm_InvoiceDayChange.Btn_InvoiceDayOk.PerformClick()
                             Dim days = Forms.Frm_InvoiceDayTable.LstVw_InvoiceDay.Items.Cast(Of ListViewItem).Select(Function(i) i.Text & ":" & i.SubItems(2).Text)
