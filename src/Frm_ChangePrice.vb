@@ -134,6 +134,7 @@ Public Class Frm_ChangePrice
                 Next
 
                 LoadPrice()
+                MySqlConnection1.Close()
             End If
         End If
     End Sub

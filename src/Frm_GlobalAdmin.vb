@@ -137,6 +137,8 @@ Public Class Frm_GlobalAdmin
                 End With
             Next
 
+        Else
+            LstVw_Coursurs.Items.Clear()
         End If
         MyCordReader.Close()
 
