@@ -208,7 +208,7 @@ Public Class Frm_ChangePrice
     End Sub
 
     Private Sub SauvegarderEnFormatCsvToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles SauvegarderEnFormatCsvToolStripMenuItem.Click
-        SaveToCsv.TestExportToCSV(LstVw_Price)
+        SaveToCsv.ExportToCSV(LstVw_Price)
     End Sub
 
 

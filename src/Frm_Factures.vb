@@ -2,7 +2,7 @@ Imports Devart.Data.MySql
 Public Class Frm_Factures
     Dim uncheck_lust_checkbox As Integer = 0
     Private Sub SauvegarderEnFormatCsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SauvegarderEnFormatCsvToolStripMenuItem.Click
-        SaveToCsv.TestExportToCSV(LstVw_factures)
+        SaveToCsv.ExportToCSV(LstVw_factures)
     End Sub
 
     Private Sub Frm_Factures_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load

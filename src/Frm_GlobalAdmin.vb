@@ -325,7 +325,7 @@ Public Class Frm_GlobalAdmin
     End Sub
 
     Private Sub SauvegarderEnFormatCsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SauvegarderEnFormatCsvToolStripMenuItem.Click
-        TestExportToCSV(Me.LstVw_Coursurs)
+        ExportToCSV(Me.LstVw_Coursurs)
     End Sub
 
 
@@ -473,7 +473,7 @@ Public Class Frm_GlobalAdmin
     End Sub
 
 
-    Private Sub HighlightWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
+    Private Sub ReplaceWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
         rtb.Text = Replace(rtb.Text, sFindString, sReplaceString, , -1, CompareMethod.Binary)
 
     End Sub
@@ -552,10 +552,10 @@ Public Class Frm_GlobalAdmin
             If Me.LstVw_Coursurs.Items(i).Checked = True Then
 
                 Frm_SendEmail.TxtBx_sTo.Text = LstVw_Coursurs.Items(i).SubItems(7).Text
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", LstVw_Coursurs.Items(i).SubItems(5).Text)
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", LstVw_Coursurs.Items(i).SubItems(10).Text)
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", LstVw_Coursurs.Items(i).SubItems(11).Text)
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "кого", "CORSUR")
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", LstVw_Coursurs.Items(i).SubItems(5).Text)
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", LstVw_Coursurs.Items(i).SubItems(10).Text)
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", LstVw_Coursurs.Items(i).SubItems(11).Text)
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "кого", "CORSUR")
             End If
         Next
 
@@ -573,10 +573,10 @@ Public Class Frm_GlobalAdmin
         MyCordReader = command.ExecuteReader
         MyCordReader.Read()
 
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "организация", dt.Rows(0).Item(5))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "поддержка", dt.Rows(0).Item(5))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "телефон", dt.Rows(0).Item(10))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "мыло", dt.Rows(0).Item(9))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "организация", dt.Rows(0).Item(5))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "поддержка", dt.Rows(0).Item(5))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "телефон", dt.Rows(0).Item(10))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "мыло", dt.Rows(0).Item(9))
 
         MyCordReader.Close()
         dt.Clear()

@@ -1,6 +1,6 @@
 Public Class Frm_InvoiceDayTable
     Private Sub SauvegarderEnFormatCsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SauvegarderEnFormatCsvToolStripMenuItem.Click
-        Call SaveToCsv.TestExportToCSV(LstVw_InvoiceDay)
+        Call SaveToCsv.ExportToCSV(LstVw_InvoiceDay)
     End Sub
 
     Private Sub Frm_InvoiceDay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

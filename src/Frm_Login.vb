@@ -5,7 +5,7 @@ Public Class Frm_Login
     Dim ClientData As New DataTable
     Dim VersionData As New DataTable
     Dim cmd As New Devart.Data.MySql.MySqlCommand
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Login.Click
+    Private Sub Btn_Login_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_Login.Click
 
         Try
 

@@ -65,7 +65,7 @@ Public Class Frm_SendEmail
 
   End Function
 
-  Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_send.Click
+  Private Sub Btn_send_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Btn_send.Click
 
     MySqlConnection1.Open()
     Dim txt As String = "SELECT * from Stdnts_SentLogin where corsur_id=:corsur_id and 	student_id=:student_id"

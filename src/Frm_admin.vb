@@ -261,7 +261,7 @@ Public Class Frm_admin
         MySqlConnection1.Close()
 
     End Sub
-    Private Sub HighlightWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
+    Private Sub ReplaceWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
         rtb.Text = Replace(rtb.Text, sFindString, sReplaceString)
     End Sub
     Private Sub ChangerLeMotDePasseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangerLeMotDePasseToolStripMenuItem.Click
@@ -279,7 +279,7 @@ Public Class Frm_admin
     End Sub
 
     Private Sub SauvegarderEnFormatCsvToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SauvegarderEnFormatCsvToolStripMenuItem.Click
-        TestExportToCSV(LstVw_Users)
+        ExportToCSV(LstVw_Users)
     End Sub
 
     Private Sub ConfigurationServeurSMTPToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConfigurationServeurSMTPToolStripMenuItem.Click
@@ -327,10 +327,10 @@ Public Class Frm_admin
         For a = 0 To LstVw_Users.Items.Count - 1
             If LstVw_Users.Items(a).Checked = True Then
                 Student_ID = LstVw_Users.Items(a).Text
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", LstVw_Users.Items(a).SubItems(1).Text & " " & LstVw_Users.Items(a).SubItems(2).Text)
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", LstVw_Users.Items(a).SubItems(4).Text)
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", (LstVw_Users.Items(a).SubItems(5).Text))
-                HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "кого", "Stagiaire")
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", LstVw_Users.Items(a).SubItems(1).Text & " " & LstVw_Users.Items(a).SubItems(2).Text)
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", LstVw_Users.Items(a).SubItems(4).Text)
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", (LstVw_Users.Items(a).SubItems(5).Text))
+                ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "кого", "Stagiaire")
             End If
         Next
 
@@ -349,10 +349,10 @@ Public Class Frm_admin
 
         reader.Read()
 
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "организация", dataset.Rows(0)(5))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "поддержка", "d'" & dataset.Rows(0)(5))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "телефон", dataset.Rows(0)(10))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "мыло", dataset.Rows(0)(9))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "организация", dataset.Rows(0)(5))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "поддержка", "d'" & dataset.Rows(0)(5))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "телефон", dataset.Rows(0)(10))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "мыло", dataset.Rows(0)(9))
 
         reader.Close()
 

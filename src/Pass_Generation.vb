@@ -368,9 +368,9 @@ Module Pass_Generation
         ' Tokens are replaced in order. A contact value containing a later token would have that
         ' token replaced too. Once replaced, a token is gone, so a second call on the same text
         ' changes nothing.
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", Client_Datas.Rows(0).Item(8))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", Login_Coursur)
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", Password_Coursur)
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "контакт", Client_Datas.Rows(0).Item(8))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "логин", Login_Coursur)
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "пароль", Password_Coursur)
         ' The reader must be closed before the same connection runs the administrator query.
         sqlReader.Close()
         Client_Datas.Clear()
@@ -396,10 +396,10 @@ Module Pass_Generation
 
 
         ' Item(5), Item(9) and Item(10) are positional columns of ADMINISTRATEUR.
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "организация", Admin_Datas.Rows(0).Item(5))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "поддержка", "d'" & Admin_Datas.Rows(0).Item(5))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "телефон", Admin_Datas.Rows(0).Item(10))
-        HighlightWords(Frm_SendEmail.RTxtBx_PassCoursur, "мыло", Admin_Datas.Rows(0).Item(9))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "организация", Admin_Datas.Rows(0).Item(5))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "поддержка", "d'" & Admin_Datas.Rows(0).Item(5))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "телефон", Admin_Datas.Rows(0).Item(10))
+        ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "мыло", Admin_Datas.Rows(0).Item(9))
         sqlReader.Close()
         Admin_Datas.Clear()
         Frm_SendEmail.RTxtBx_Modif.Visible = False
@@ -411,7 +411,7 @@ Module Pass_Generation
     ''' Replaces every case-sensitive occurrence. Setting Text drops any formatting the RichTextBox
     ''' held.
     ''' </summary>
-    Private Sub HighlightWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
+    Private Sub ReplaceWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
 
         ' Here, we use the Microsoft.VisualBasic Replace function to
         ' change all occurrences of sFindString into sReplaceString.
@@ -421,7 +421,7 @@ Module Pass_Generation
     ''' <summary>
     ''' The selected text is what gets replaced, and sFindString is what is written in its place.
     ''' </summary>
-    Private Sub HighlightWordsssss(ByVal rtb As RichTextBox, ByVal sFindString As String)
+    Private Sub ReplaceSelectedText(ByVal rtb As RichTextBox, ByVal sFindString As String)
         ' Here we loop through all instances of TEXTtochangeBY in our
         ' RichTextBox.  We get the start position of the first selected
         ' text.  We continue the loop as long as start is less than

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.Windows.Forms
 
 Module SaveToCsv
-    Public Sub TestExportToCSV(ByVal lv As ListView)
+    Public Sub ExportToCSV(ByVal lv As ListView)
         Dim sfdSaveTo As New SaveFileDialog
         With sfdSaveTo
             .Title = "Choose file to save to"
