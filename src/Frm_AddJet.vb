@@ -88,10 +88,10 @@ Public Class Frm_AddJet
             Dim sqlAdapter3 As New MySqlDataAdapter
             Dim dt3 As New DataTable
 
-            Dim Insert3 As String = "SELECT * FROM " + "Client_login" + " where " + "corsur_id" + "=@corsur_id;"
+            Dim Select3 As String = "SELECT * FROM " + "Client_login" + " where " + "corsur_id" + "=@corsur_id;"
 
             sqlcommand3.Connection = MySqlConnection1
-            sqlcommand3.CommandText = Insert3
+            sqlcommand3.CommandText = Select3
             sqlcommand3.Parameters.AddWithValue("@corsur_id", CStr(GlobalVariables.Client_ID))
             sqlAdapter3.SelectCommand = sqlcommand3
             sqlAdapter3.Fill(dt3)
@@ -113,16 +113,16 @@ Public Class Frm_AddJet
                 .Parameters.AddWithValue("@jeton", CStr(CInt(TxtBx_AddJet.Text)))
                 .Parameters.AddWithValue("@request_date", Date.Now.ToString("yyyy-MM-dd"))
             End With
-            Dim Addjet_command_result As Integer = sqlCommand32.ExecuteNonQuery()
+            sqlCommand32.ExecuteNonQuery()
 
 
-            Dim INSERTExEnTsE As String = "INSERT INTO " + "Facture_Admin" +
+            Dim INSERTFACTURE_ADMIN As String = "INSERT INTO " + "Facture_Admin" +
                                          " ( globaladmin_id, corsur_id, facture_id, compagny, total_price, generation_date ) VALUES ( @globaladmin_id, @corsur_id, @facture_id, @compagny, @total_price, @generation_date )"
 
 
             Dim sqlCommand31 As New MySqlCommand
             With sqlCommand31
-                .CommandText = INSERTExEnTsE
+                .CommandText = INSERTFACTURE_ADMIN
                 .Connection = MySqlConnection1
                 .Parameters.AddWithValue("@globaladmin_id", CStr(GlobalVariables.globaladmin_id_const))
                 .Parameters.AddWithValue("@corsur_id", CStr(GlobalVariables.Client_ID))
@@ -131,28 +131,28 @@ Public Class Frm_AddJet
                 .Parameters.AddWithValue("@total_price", CStr(CInt(TxtBx_AddJet.Text) * GlobalVariables.StandartPrice))
                 .Parameters.AddWithValue("@generation_date", Date.Now.ToString("yyyy-MM-dd"))
             End With
-            Dim ExEnTS_command_result As Integer = sqlCommand31.ExecuteNonQuery()
+            sqlCommand31.ExecuteNonQuery()
 
             Dim Add_query As String = "UPDATE " + "Client_login" +
                         " SET max= max+@jeton where " + "corsur_id" + "=@corsur_id"
-            Dim Addozcommand As New MySqlCommand
-            With Addozcommand
+            Dim Addcommand As New MySqlCommand
+            With Addcommand
                 .CommandText = Add_query
                 .Connection = MySqlConnection1
                 .Parameters.AddWithValue("@jeton", CStr(CInt(TxtBx_AddJet.Text)))
                 .Parameters.AddWithValue("@corsur_id", CStr(GlobalVariables.AddJet_id))
             End With
-            Dim Addjet_ncommand_result As Integer = Addozcommand.ExecuteNonQuery()
+            Addcommand.ExecuteNonQuery()
 
-            Dim AddAquery As String = "UPDATE " + "Client_login" +
+            Dim Validation_query As String = "UPDATE " + "Client_login" +
                                 " SET validation= '' where " + "corsur_id" + "=@corsur_id"
-            Dim Addccommand As New MySqlCommand
-            With Addccommand
-                .CommandText = AddAquery
+            Dim Validationcommand As New MySqlCommand
+            With Validationcommand
+                .CommandText = Validation_query
                 .Connection = MySqlConnection1
                 .Parameters.AddWithValue("@corsur_id", CStr(GlobalVariables.AddJet_id))
             End With
-            Dim commandresult As Integer = Addccommand.ExecuteNonQuery()
+            Dim commandresult As Integer = Validationcommand.ExecuteNonQuery()
 
             If (commandresult > 0) Then
 
@@ -165,7 +165,7 @@ Public Class Frm_AddJet
 
             Me.Close()
 
-            GlobalVariables.NumeroFacturePrint = CStr(NewFacture_id)
+            GlobalVariables.NumeroFacturePrint = NewFacture_id
             Frm_Facture.Lbl_datefact.Text = Date.Now.ToString("yyyy-MM-dd")
             Frm_Facture.Show()
         Else

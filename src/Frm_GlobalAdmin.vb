@@ -79,11 +79,11 @@ Public Class Frm_GlobalAdmin
             .Fill(dt)
         End With
 
-        Dim MyCordReader As MySqlDataReader
-        MyCordReader = command.ExecuteReader
-        MyCordReader.Read()
-        If MyCordReader.HasRows Then
-            MyCordReader.Close()
+        Dim MyRecordReader As MySqlDataReader
+        MyRecordReader = command.ExecuteReader
+        MyRecordReader.Read()
+        If MyRecordReader.HasRows Then
+            MyRecordReader.Close()
 
             LstVw_Coursurs.Items.Clear()
 
@@ -140,7 +140,7 @@ Public Class Frm_GlobalAdmin
         Else
             LstVw_Coursurs.Items.Clear()
         End If
-        MyCordReader.Close()
+        MyRecordReader.Close()
 
         'mark in red the clients whose invoice day is today and who have used tokens
         ssql2 = "SELECT * from Client_InvoiceDay where globaladmin_id=:globaladmin_id ;"
@@ -156,10 +156,10 @@ Public Class Frm_GlobalAdmin
             .SelectCommand = command
             .Fill(dt2)
         End With
-        MyCordReader = command.ExecuteReader
-        MyCordReader.Read()
-        If MyCordReader.HasRows Then
-            MyCordReader.Close()
+        MyRecordReader = command.ExecuteReader
+        MyRecordReader.Read()
+        If MyRecordReader.HasRows Then
+            MyRecordReader.Close()
 
             For i = 0 To dt2.Rows.Count - 1
                 For y = 0 To LstVw_Coursurs.Items.Count - 1
@@ -169,7 +169,7 @@ Public Class Frm_GlobalAdmin
                 Next
             Next
         End If
-        MyCordReader.Close()
+        MyRecordReader.Close()
 
     End Sub
 
@@ -367,10 +367,10 @@ Public Class Frm_GlobalAdmin
                     .SelectCommand = myCommandInvoiceId
                     .Fill(dt4)
                 End With
-                Dim MyCordReader3 As MySqlDataReader
-                MyCordReader3 = myCommandInvoiceId.ExecuteReader
-                MyCordReader3.Read()
-                If MyCordReader3.HasRows Then
+                Dim MyRecordReader3 As MySqlDataReader
+                MyRecordReader3 = myCommandInvoiceId.ExecuteReader
+                MyRecordReader3.Read()
+                If MyRecordReader3.HasRows Then
                     If Not IsDBNull(dt4.Rows.Item(0).Item(0)) Then
                         MySqlConnection1.Close()
                         Exit Sub
@@ -378,7 +378,7 @@ Public Class Frm_GlobalAdmin
                         facture_id_2 = 1
                     End If
                 End If
-                MyCordReader3.Close()
+                MyRecordReader3.Close()
 
                 Dim dt3 As New DataTable
                 Dim myCommand3 As New MySqlCommand
@@ -392,10 +392,10 @@ Public Class Frm_GlobalAdmin
                     .SelectCommand = myCommand3
                     .Fill(dt3)
                 End With
-                Dim MyCordReader2 As MySqlDataReader
-                MyCordReader2 = myCommand3.ExecuteReader
-                MyCordReader2.Read()
-                If MyCordReader2.HasRows Then
+                Dim MyRecordReader2 As MySqlDataReader
+                MyRecordReader2 = myCommand3.ExecuteReader
+                MyRecordReader2.Read()
+                If MyRecordReader2.HasRows Then
 
                     If LstVw_Coursurs.Items(ii).SubItems(8).Text = "" Or LstVw_Coursurs.Items(ii).SubItems(8).Text = "illimité" Then
                         sum = 0
@@ -404,7 +404,7 @@ Public Class Frm_GlobalAdmin
                     End If
 
                 End If
-                MyCordReader2.Close()
+                MyRecordReader2.Close()
 
                 ssql3 = "INSERT INTO Facture_Admin ( globaladmin_id, corsur_id, facture_id, compagny, total_price, generation_date ) VALUES ( :globaladmin_id, :corsur_id, :facture_id, :compagny, :total_price, :generation_date )"
 
@@ -480,7 +480,7 @@ Public Class Frm_GlobalAdmin
 
     Private Sub ViaOutlookToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViaOutlookToolStripMenuItem.Click
         Dim sSql, fileName As String
-        Dim MyCordReader As MySqlDataReader
+        Dim MyRecordReader As MySqlDataReader
 
         For i = 0 To LstVw_Coursurs.Items.Count - 1
             If Me.LstVw_Coursurs.Items(i).Checked = True Then
@@ -518,15 +518,15 @@ Public Class Frm_GlobalAdmin
                     .SelectCommand = command
                     .Fill(dt)
                 End With
-                MyCordReader = command.ExecuteReader
-                MyCordReader.Read()
+                MyRecordReader = command.ExecuteReader
+                MyRecordReader.Read()
 
                 item.HTMLBody = item.HTMLBody.Replace("организация", dt.Rows(0).Item(5))
                 item.HTMLBody = item.HTMLBody.Replace("поддержка", dt.Rows(0).Item(5))
                 item.HTMLBody = item.HTMLBody.Replace("телефон", dt.Rows(0).Item(10))
                 item.HTMLBody = item.HTMLBody.Replace("мыло", dt.Rows(0).Item(9))
 
-                MyCordReader.Close()
+                MyRecordReader.Close()
                 dt.Clear()
 
                 MySqlConnection1.Close()
@@ -539,7 +539,7 @@ Public Class Frm_GlobalAdmin
     Private Sub ViaSMTPPrivéToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViaSMTPPrivéToolStripMenuItem.Click
         Dim ssql As String
         Dim dt As New DataTable
-        Dim MyCordReader As MySqlDataReader
+        Dim MyRecordReader As MySqlDataReader
         Dim command As New MySqlCommand
         Dim adapter As New MySqlDataAdapter
 
@@ -570,15 +570,15 @@ Public Class Frm_GlobalAdmin
             .SelectCommand = command
             .Fill(dt)
         End With
-        MyCordReader = command.ExecuteReader
-        MyCordReader.Read()
+        MyRecordReader = command.ExecuteReader
+        MyRecordReader.Read()
 
         ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "организация", dt.Rows(0).Item(5))
         ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "поддержка", dt.Rows(0).Item(5))
         ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "телефон", dt.Rows(0).Item(10))
         ReplaceWords(Frm_SendEmail.RTxtBx_PassCoursur, "мыло", dt.Rows(0).Item(9))
 
-        MyCordReader.Close()
+        MyRecordReader.Close()
         dt.Clear()
 
         Frm_SendEmail.RTxtBx_PassCoursur.Visible = True
@@ -591,7 +591,7 @@ Public Class Frm_GlobalAdmin
 
     Private Sub AutreToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles AutreToolStripMenuItem.Click
         Dim Email, ssql As String
-        Dim MyCordReader As MySqlDataReader
+        Dim MyRecordReader As MySqlDataReader
 
         For i = 0 To LstVw_Coursurs.Items.Count - 1
             If Me.LstVw_Coursurs.Items(i).Checked = True Then
@@ -628,8 +628,8 @@ Public Class Frm_GlobalAdmin
                     .SelectCommand = command
                     .Fill(dt)
                 End With
-                MyCordReader = command.ExecuteReader
-                MyCordReader.Read()
+                MyRecordReader = command.ExecuteReader
+                MyRecordReader.Read()
 
                 body += "Cordialement, l’équipe " & StrToHex(dt.Rows(0).Item(5).ToString) & "%0D%0A"
                 body += "Vous avez des questions ?%0D%0A"
@@ -637,7 +637,7 @@ Public Class Frm_GlobalAdmin
                 body += "Support d'" & StrToHex(dt.Rows(0).Item(5).ToString) & " du lundi au vendredi de 8h à 12h et de 13h à 17h %0D%0A"
                 body += "Courriel : " & StrToHex(dt.Rows(0).Item(9).ToString)
 
-                MyCordReader.Close()
+                MyRecordReader.Close()
                 dt.Clear()
 
                 Frm_SendEmail.RTxtBx_PassCoursur.Visible = True
@@ -700,14 +700,14 @@ Public Class Frm_GlobalAdmin
                     .Fill(dt)
                 End With
 
-                Dim MyCordReader As MySqlDataReader
-                MyCordReader = myCommand.ExecuteReader
-                MyCordReader.Read()
+                Dim MyRecordReader As MySqlDataReader
+                MyRecordReader = myCommand.ExecuteReader
+                MyRecordReader.Read()
                 If Not dt Is Nothing AndAlso dt.Rows.Count > 0 Then
                     Dim order_date As Date
                     order_date = dt.Rows(0).Item(7)
                     If order_date <> Date.Today Then
-                        MyCordReader.Close()
+                        MyRecordReader.Close()
 
                         'Poluhanie aktualnii 4enu
                         Dim alledor_web_datatable_2 As New DataTable
@@ -723,13 +723,13 @@ Public Class Frm_GlobalAdmin
                             .SelectCommand = myCommand_2
                             .Fill(alledor_web_datatable_2)
                         End With
-                        Dim MyCordReader_2 As MySqlDataReader
-                        MyCordReader_2 = myCommand.ExecuteReader
-                        MyCordReader_2.Read()
+                        Dim MyRecordReader_2 As MySqlDataReader
+                        MyRecordReader_2 = myCommand.ExecuteReader
+                        MyRecordReader_2.Read()
                         If alledor_web_datatable_2.Rows.Count > 0 Then
                             price = alledor_web_datatable_2.Rows(0).Item(3)
                         End If
-                        MyCordReader_2.Close()
+                        MyRecordReader_2.Close()
                         Dim facture_dt As New DataTable
                         Dim myCommand_5 As New MySqlCommand
                         Dim adapter_5 As New MySqlDataAdapter
@@ -741,9 +741,9 @@ Public Class Frm_GlobalAdmin
                             .SelectCommand = myCommand_5
                             .Fill(facture_dt)
                         End With
-                        Dim MyCordReader_5 As MySqlDataReader
-                        MyCordReader_5 = myCommand_5.ExecuteReader
-                        MyCordReader_5.Read()
+                        Dim MyRecordReader_5 As MySqlDataReader
+                        MyRecordReader_5 = myCommand_5.ExecuteReader
+                        MyRecordReader_5.Read()
                         If facture_dt.Rows.Count > 0 Then
                             If Not IsDBNull(facture_dt.Rows(0).Item(0)) Then
                                 generate_new_facture_id = facture_dt.Rows(0).Item(0) + 1
@@ -752,7 +752,7 @@ Public Class Frm_GlobalAdmin
                             End If
                         End If
 
-                        MyCordReader_5.Close()
+                        MyRecordReader_5.Close()
 
                         Dim ClientProfileData As New DataTable
                         Dim ssql_3 As String
@@ -763,11 +763,11 @@ Public Class Frm_GlobalAdmin
                             .SelectCommand = myCommand
                             .Fill(ClientProfileData)
                         End With
-                        Dim MyCordReader2 As MySqlDataReader
-                        MyCordReader2 = myCommand.ExecuteReader
-                        MyCordReader2.Read()
+                        Dim MyRecordReader2 As MySqlDataReader
+                        MyRecordReader2 = myCommand.ExecuteReader
+                        MyRecordReader2.Read()
 
-                        MyCordReader2.Close()
+                        MyRecordReader2.Close()
 
                         used_price = Math.Round((UsedJetNumb(Client_ID) * price), 2, MidpointRounding.AwayFromZero)
 
@@ -813,7 +813,7 @@ Public Class Frm_GlobalAdmin
 
                     End If
                 Else
-                    MyCordReader.Close()
+                    MyRecordReader.Close()
 
                     'Poluhanie aktualnii 4enu
                     Dim alledor_web_datatable_2 As New DataTable
@@ -829,13 +829,13 @@ Public Class Frm_GlobalAdmin
                         .SelectCommand = myCommand_2
                         .Fill(alledor_web_datatable_2)
                     End With
-                    Dim MyCordReader_2 As MySqlDataReader
-                    MyCordReader_2 = myCommand.ExecuteReader
-                    MyCordReader_2.Read()
+                    Dim MyRecordReader_2 As MySqlDataReader
+                    MyRecordReader_2 = myCommand.ExecuteReader
+                    MyRecordReader_2.Read()
                     If alledor_web_datatable_2.Rows.Count > 0 Then
                         price_2 = alledor_web_datatable_2.Rows(0).Item(3)
                     End If
-                    MyCordReader_2.Close()
+                    MyRecordReader_2.Close()
                     Dim facture_dt As New DataTable
                     Dim myCommand_5 As New MySqlCommand
                     Dim adapter_5 As New MySqlDataAdapter
@@ -847,9 +847,9 @@ Public Class Frm_GlobalAdmin
                         .SelectCommand = myCommand_5
                         .Fill(facture_dt)
                     End With
-                    Dim MyCordReader_5 As MySqlDataReader
-                    MyCordReader_5 = myCommand_5.ExecuteReader
-                    MyCordReader_5.Read()
+                    Dim MyRecordReader_5 As MySqlDataReader
+                    MyRecordReader_5 = myCommand_5.ExecuteReader
+                    MyRecordReader_5.Read()
                     If facture_dt.Rows.Count > 0 Then
                         If Not IsDBNull(facture_dt.Rows(0).Item(0)) Then
                             generate_new_facture_id_2 = facture_dt.Rows(0).Item(0) + 1
@@ -858,7 +858,7 @@ Public Class Frm_GlobalAdmin
                         End If
                     End If
 
-                    MyCordReader_5.Close()
+                    MyRecordReader_5.Close()
 
                     Dim ClientProfileData_2 As New DataTable
                     Dim ssql_3 As String
@@ -869,11 +869,11 @@ Public Class Frm_GlobalAdmin
                         .SelectCommand = myCommand
                         .Fill(ClientProfileData_2)
                     End With
-                    Dim MyCordReader2__ As MySqlDataReader
-                    MyCordReader2__ = myCommand.ExecuteReader
-                    MyCordReader2__.Read()
+                    Dim MyRecordReader2 As MySqlDataReader
+                    MyRecordReader2 = myCommand.ExecuteReader
+                    MyRecordReader2.Read()
 
-                    MyCordReader2__.Close()
+                    MyRecordReader2.Close()
 
                     used_price = Math.Round((UsedJetNumb(Client_ID) * price_2), 2, MidpointRounding.AwayFromZero)
 
@@ -918,7 +918,7 @@ Public Class Frm_GlobalAdmin
 
                 End If
 
-                MyCordReader.Close()
+                MyRecordReader.Close()
             End If
 
         Next
@@ -979,8 +979,8 @@ Public Class Frm_GlobalAdmin
         End If
 
         Dim ssql, ssql2 As String
-        Dim MyCordReader2 As MySqlDataReader
-        Dim MyCordReader As MySqlDataReader
+        Dim MyRecordReader2 As MySqlDataReader
+        Dim MyRecordReader As MySqlDataReader
 
         ssql = "SELECT * from Stdnts_SentLogin;"
         Dim adapter As New MySqlDataAdapter
@@ -995,9 +995,9 @@ Public Class Frm_GlobalAdmin
             .SelectCommand = myCommand
             .Fill(StdntUsedJet)
         End With
-        MyCordReader2 = myCommand.ExecuteReader
-        MyCordReader2.Read()
-        MyCordReader2.Close()
+        MyRecordReader2 = myCommand.ExecuteReader
+        MyRecordReader2.Read()
+        MyRecordReader2.Close()
 
         ssql2 = "SELECT * from Client_Jet;"
         Dim adapter2 As New MySqlDataAdapter
@@ -1012,9 +1012,9 @@ Public Class Frm_GlobalAdmin
             .SelectCommand = myCommand2
             .Fill(PayedJet)
         End With
-        MyCordReader = myCommand2.ExecuteReader
-        MyCordReader.Read()
-        MyCordReader.Close()
+        MyRecordReader = myCommand2.ExecuteReader
+        MyRecordReader.Read()
+        MyRecordReader.Close()
 
     End Sub
 

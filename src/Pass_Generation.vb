@@ -303,15 +303,9 @@ Module Pass_Generation
         Dim STmnt, Login_Coursur, Password_Coursur, STmnt2 As String
         Dim Client_Datas As DataTable = New DataTable()
         Dim Admin_Datas As DataTable = New DataTable()
-        Dim sqlDtaapdr As New MySqlDataAdapter
+        Dim sqlDataAdapter As New MySqlDataAdapter
         'DONNEE ADMIN
         Dim chainee As String
-        Dim sqlCmdd As MySqlCommand
-        Dim sqlDtaapddr As MySqlDataAdapter
-        'DONNEE CLIENT
-
-        Dim sqlCmdddd As MySqlCommand
-        Dim sqlDtaapdddr As MySqlDataAdapter
         If SqlConnection.State = ConnectionState.Closed Then SqlConnection.Open()
         Login_Coursur = RandomPassword.Generate(8, 10)
         Password_Coursur = RandomPassword.Generate(8, 10)
@@ -347,17 +341,13 @@ Module Pass_Generation
         ' This is reset so the next call inserts unless the caller sets AddPass_ID again.
         AddPass_ID = 0
         ' VARIABLE POUR INSERTE DU LOGIN OU PASSWORD
-        sqlCmdddd = SqlCMD
         ' The SELECT reuses the parameters of the write. They must stay attached until
         ' Parameters.Clear further down.
-        sqlCmdddd.CommandText = STmnt2
-        sqlCmdddd.Connection = SqlConnection
-        sqlCmdddd = Nothing
+        SqlCMD.CommandText = STmnt2
+        SqlCMD.Connection = SqlConnection
 
-        sqlDtaapdddr = sqlDtaapdr
-        sqlDtaapdddr.SelectCommand = SqlCMD
-        sqlDtaapdddr.Fill(Client_Datas)
-        sqlDtaapdddr = Nothing
+        sqlDataAdapter.SelectCommand = SqlCMD
+        sqlDataAdapter.Fill(Client_Datas)
 
         sqlReader = SqlCMD.ExecuteReader
         sqlReader.Read()
@@ -378,17 +368,13 @@ Module Pass_Generation
 
         ' VARIABLE POUR INSERTE DU LOGIN OU PASSWORD
         chainee = "SELECT * from ADMINISTRATEUR where login='ADMIN_LOGIN' and pass='ADMIN_PASSWORD'"
-        sqlCmdd = SqlCMD
-        sqlCmdd.CommandText = chainee
-        sqlCmdd.Connection = SqlConnection
-        sqlCmdd = Nothing
+        SqlCMD.CommandText = chainee
+        SqlCMD.Connection = SqlConnection
 
         ' Parameters were cleared above, so this query runs with none. Rows(0) requires that
         ' administrator row to exist.
-        sqlDtaapddr = sqlDtaapdr
-        sqlDtaapddr.SelectCommand = SqlCMD
-        sqlDtaapddr.Fill(Admin_Datas)
-        sqlDtaapddr = Nothing
+        sqlDataAdapter.SelectCommand = SqlCMD
+        sqlDataAdapter.Fill(Admin_Datas)
 
 
         sqlReader = SqlCMD.ExecuteReader
