@@ -13,7 +13,7 @@ Public Class Frm_AddPrice
 
         If Double.TryParse(TempTxtBx, TempFloat) Then
 
-            GlobalVariables.StandartPrice = Convert.ToDouble(TempTxtBx)
+            GlobalVariables.StandartPrice = TempFloat
 
             Me.Close()
 

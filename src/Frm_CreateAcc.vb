@@ -43,7 +43,7 @@ Public Class Frm_CreateAcc
                 If Me.RdBt_OneShot.Visible = False Then
                     TxtBx_compagny.Text = "ADP UO/ENTITE : " & Me.TxtBx_compagny.Text
                 End If
-                Dim connectionstring As String
+                Dim insertstring As String
                 Dim commandstring As String
                 Dim commandstring2 As String
                 Dim selectCommand3 As Devart.Data.MySql.MySqlCommand
@@ -135,17 +135,17 @@ Public Class Frm_CreateAcc
 
                 If Me.RdBt_OneShot.Checked = True Then
 
-                    connectionstring = "INSERT INTO Client_login ( globaladmin_id, corsur_id, login, password, compagny, ville, zip, adress, contact, tel, email, max, rest, validation, one_shot ) VALUES ( :globaladmin_id, :corsur_id, '', '', :compagny, :ville, :zip, :adress, :contact, :tel, :email, :max, '', '', 'Oui')"
+                    insertstring = "INSERT INTO Client_login ( globaladmin_id, corsur_id, login, password, compagny, ville, zip, adress, contact, tel, email, max, rest, validation, one_shot ) VALUES ( :globaladmin_id, :corsur_id, '', '', :compagny, :ville, :zip, :adress, :contact, :tel, :email, :max, '', '', 'Oui')"
                     selectCmd2.Parameters.AddWithValue("max", Me.TxtBx_max.Text)
 
                 Else
-                    connectionstring = "INSERT INTO Client_login ( globaladmin_id, corsur_id, login, password, compagny, ville, zip, adress, contact, tel, email, max, rest, validation ) VALUES ( :globaladmin_id, :corsur_id, '', '', :compagny, :ville, :zip, :adress, :contact, :tel, :email, '', '1000', '')"
+                    insertstring = "INSERT INTO Client_login ( globaladmin_id, corsur_id, login, password, compagny, ville, zip, adress, contact, tel, email, max, rest, validation ) VALUES ( :globaladmin_id, :corsur_id, '', '', :compagny, :ville, :zip, :adress, :contact, :tel, :email, '', '1000', '')"
 
                 End If
 
                 'INSERT Command to add Client in MySQL Client_Login
                 selectCmd2.Connection = Me.MySqlConnection1
-                selectCmd2.CommandText = connectionstring
+                selectCmd2.CommandText = insertstring
                 With selectCmd2.Parameters
                     .AddWithValue("globaladmin_id", CStr(globaladmin_id_const))
                     .AddWithValue("corsur_id", CStr(num2))
@@ -192,10 +192,10 @@ Public Class Frm_CreateAcc
                         .AddWithValue("request_date", Date.Now.ToString("yyyy-MM-dd"))
                     End With
                     selectCommand4.ExecuteNonQuery()
-                    connectionstring = "INSERT INTO Facture_Admin ( globaladmin_id, corsur_id, facture_id, compagny, total_price, generation_date ) VALUES ( :globaladmin_id, :corsur_id, :facture_id, :compagny, :total_price, :generation_date)"
+                    insertstring = "INSERT INTO Facture_Admin ( globaladmin_id, corsur_id, facture_id, compagny, total_price, generation_date ) VALUES ( :globaladmin_id, :corsur_id, :facture_id, :compagny, :total_price, :generation_date)"
                     selectCommand3 = New Devart.Data.MySql.MySqlCommand
                     With selectCommand3
-                        .CommandText = connectionstring
+                        .CommandText = insertstring
                         .Connection = Me.MySqlConnection1
                     End With
                     With selectCommand3.Parameters
@@ -236,9 +236,9 @@ Public Class Frm_CreateAcc
                 Frm_Facture.Show()
 
             ElseIf Me.RdBtn_EnCompte.Checked = True And Me.RdBt_OneShot.Visible = True Then
-                Dim hide As Integer
-                hide = MsgBox("Afin de valider votre statut client en compte merci de:" & vbCrLf & "1. Télécharger et imprimer le contrat de prestation;" & vbCrLf & "2. Compléter celui-ci sans oublier d’apposer le tampon de votre entreprise en plus de votre signature;" & vbCrLf & "3. Retourner le contrat par courrier à l’adresse figurant dans le document" & vbCrLf & "Une fois le document réceptionné nous serons en mesure de vous confirmer votre statut client en compte et de vous communiquer vos identifiants.")
-                If hide = 1 Then
+                Dim answer As Integer
+                answer = MsgBox("Afin de valider votre statut client en compte merci de:" & vbCrLf & "1. Télécharger et imprimer le contrat de prestation;" & vbCrLf & "2. Compléter celui-ci sans oublier d’apposer le tampon de votre entreprise en plus de votre signature;" & vbCrLf & "3. Retourner le contrat par courrier à l’adresse figurant dans le document" & vbCrLf & "Une fois le document réceptionné nous serons en mesure de vous confirmer votre statut client en compte et de vous communiquer vos identifiants.")
+                If answer = MsgBoxResult.Ok Then
                     OpenWithDefault("http://contracts.example/DOC/CONTRAT_FOAD_1.pdf")
                 End If
 

@@ -47,7 +47,7 @@ Public Class Frm_DestEmail
                     .Parameters.AddWithValue("@sent", TxtBx_DestEmail.Text)
                 End With
 
-                Dim reader As Integer = cmd.ExecuteNonQuery
+                cmd.ExecuteNonQuery()
             Else
 
                 SQLText = "Insert Stdnts_SentLogin (corsur_id, student_id, sent) VALUES (@corsur_id, @student_id, @sent)"
@@ -62,7 +62,7 @@ Public Class Frm_DestEmail
             Dim cmdInfor As New MySqlCommand
             Dim dtaInfor As New MySqlDataAdapter
             Dim dtInfor As New DataTable
-            Dim filename As String = System.IO.Path.Combine(Application.StartupPath.ToString, "StagiaireIDMail.oft")
+            Dim filename As String = System.IO.Path.Combine(Application.StartupPath, "StagiaireIDMail.oft")
             ns = objOL.GetNamespace("MAPI")
             containerFolder = ns.GetDefaultFolder(Microsoft.Office.Interop.Outlook.OlDefaultFolders.olFolderInbox)
 
@@ -140,7 +140,7 @@ Public Class Frm_DestEmail
                     .Parameters.AddWithValue("@sent", TxtBx_DestEmail.Text)
                 End With
 
-                Dim reader As Integer = cmd.ExecuteNonQuery
+                cmd.ExecuteNonQuery()
             Else
 
                 SQLText = "Insert Stdnts_SentLogin (corsur_id, student_id, sent) VALUES (@corsur_id, @student_id, @sent)"

@@ -224,8 +224,8 @@ Public Class Frm_Facture
 
             PrintPreviewDialog1.Document = PrintDocument1
             PrintPreviewDialog1.ShowDialog()
-        Catch PrintAssemblies As Exception
-            MsgBox("The printing operation failed" & vbNewLine & PrintAssemblies.Message)
+        Catch ex As Exception
+            MsgBox("The printing operation failed" & vbNewLine & ex.Message)
         End Try
         g.Dispose()
         g = Nothing

@@ -545,8 +545,7 @@ Public Class Frm_GlobalAdmin
 
         SendType = "SMTP"
         Frm_SendEmail.TxtBx_Object.Text = "Identifian formation en-ligne 11.2.6.2"
-        Dim modif = Frm_SendEmail.RTxtBx_Modif.Text
-        Frm_SendEmail.RTxtBx_PassCoursur.Text = modif
+        Frm_SendEmail.RTxtBx_PassCoursur.Text = Frm_SendEmail.RTxtBx_Modif.Text
 
         For i = 0 To LstVw_Coursurs.Items.Count - 1
             If Me.LstVw_Coursurs.Items(i).Checked = True Then
@@ -653,15 +652,13 @@ Public Class Frm_GlobalAdmin
     End Sub
 
     Sub MailTo(ByVal EmailAddress As String)
-        Dim mailProcess As New Process
-        mailProcess.StartInfo.FileName = "mailto:" & EmailAddress & "?subject=Identifiants formation en-ligne 11.2.6.2&body=" & body
-        OpenWithDefault(mailProcess.StartInfo.FileName)
+        OpenWithDefault("mailto:" & EmailAddress & "?subject=Identifiants formation en-ligne 11.2.6.2&body=" & body)
     End Sub
 
     Function StrToHex(ByVal Data As String) As String
         Dim Temp As String = ""
         While Data.Length > 0
-            Dim X As String = Hex(Asc(Data.Substring(0, 1).ToString))
+            Dim X As String = Hex(Asc(Data.Substring(0, 1)))
             Temp &= "%" & X
             Data = Data.Substring(1, Data.Length - 1)
         End While

@@ -18,7 +18,7 @@ Public Class Frm_InvoiceDayChange
             .Parameters.AddWithValue("corsur_id", CStr(Client_ID))
         End With
 
-        Dim VarNumberModif As Integer = MysqlCmd.ExecuteNonQuery()
+        MysqlCmd.ExecuteNonQuery()
 
         MySqlConnection1.Close()
 

@@ -172,14 +172,14 @@ Public Class Frm_Login
                                   & "" _
                                   & Environment.NewLine _
                                 & " Est-ce que vous avez déjà reçu l’email « CLIENT » ?", "ATTENTION", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation)
-        If Response = 6 Then
+        If Response = DialogResult.Yes Then
 
             newurl = "https://portal.example/app/clientLearning.aspx?lang=fr-fr"
             OpenWithDefault(newurl)
             Me.Close()
 
 
-        ElseIf Response = 7 Then
+        ElseIf Response = DialogResult.No Then
 
 
             Try

@@ -82,7 +82,6 @@ Public Class Frm_SendEmail
 
     Dim reader As MySqlDataReader = command.ExecuteReader()
     reader.Read()
-    Dim Verif As Integer
     reader.Close()
 
 
@@ -96,7 +95,7 @@ Public Class Frm_SendEmail
       command.CommandText = mysql1
       command.Connection = MySqlConnection1
       command.Parameters.AddWithValue("sent", TxtBx_sTo.Text)
-      Verif = command.ExecuteNonQuery()
+      command.ExecuteNonQuery()
     Else
       Dim mysql2 As String = "Insert Stdnts_SentLogin (corsur_id, student_id, sent) VALUES (:corsur_id, :student_id, :sent)"
       command.Connection = MySqlConnection1

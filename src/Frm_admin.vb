@@ -201,7 +201,7 @@ Public Class Frm_admin
                 cmd.CommandText = sttmnts
                 cmd.Connection = MySqlConnection1
 
-                Dim rows As Integer = cmd.ExecuteNonQuery()
+                cmd.ExecuteNonQuery()
 
                 GetStudPass()
 
@@ -321,8 +321,7 @@ Public Class Frm_admin
         SendType = "SMTP"
 
         Frm_SendEmail.TxtBx_Object.Text = "Identifian formation en-ligne 11.2.6.2"
-        Dim TmpTxt As String = Frm_SendEmail.RTxtBx_Modif.Text
-        Frm_SendEmail.RTxtBx_PassCoursur.Text = TmpTxt
+        Frm_SendEmail.RTxtBx_PassCoursur.Text = Frm_SendEmail.RTxtBx_Modif.Text
 
         For a = 0 To LstVw_Users.Items.Count - 1
             If LstVw_Users.Items(a).Checked = True Then
@@ -384,19 +383,14 @@ Public Class Frm_admin
 
     Public Sub MailTo(ByVal EmailAddress As String)
 
-        ' Declare variables and objects
-        Dim proc As New Process
-        ' Assign the Process object a program
-        proc.StartInfo.FileName = "mailto:" & EmailAddress & "?subject=Identifiants formation en-ligne 11.2.6.2&body=" & body
-        ' Launch the object
-        OpenWithDefault(proc.StartInfo.FileName)
+        OpenWithDefault("mailto:" & EmailAddress & "?subject=Identifiants formation en-ligne 11.2.6.2&body=" & body)
 
     End Sub
     Public Function StrToHex(Data As String) As String
         StrToHex = ""
 
         While Data.Length > 0
-            Dim hexValue As String = Hex$(Asc(Data.Substring(0, 1).ToString))
+            Dim hexValue As String = Hex$(Asc(Data.Substring(0, 1)))
             StrToHex += "%" + hexValue
             Data = Data.Substring(1, Data.Length - 1)
         End While
