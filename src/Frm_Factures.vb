@@ -49,12 +49,12 @@ Public Class Frm_Factures
             LstVw_factures.Items.Clear()
             For i As Integer = 0 To dt.Rows.Count - 1
                 With LstVw_factures
-                    .Items.Add(dt.Rows(i)(("corsur_id")))
+                    .Items.Add(dt.Rows(i)("corsur_id"))
                     With .Items(.Items.Count - 1).SubItems
-                        .Add(dt.Rows(i)(("compagny")))
-                        .Add(dt.Rows(i)(("facture_id")))
-                        .Add(dt.Rows(i)(("total_price")))
-                        .Add(dt.Rows(i)(("generation_date")))
+                        .Add(dt.Rows(i)("compagny"))
+                        .Add(dt.Rows(i)("facture_id"))
+                        .Add(dt.Rows(i)("total_price"))
+                        .Add(dt.Rows(i)("generation_date"))
                     End With
                 End With
             Next

@@ -3,7 +3,7 @@ Public Class Frm_InvoiceDayTable
         Call SaveToCsv.ExportToCSV(LstVw_InvoiceDay)
     End Sub
 
-    Private Sub Frm_InvoiceDay_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub Frm_InvoiceDayTable_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         If MySqlConnection1.State = ConnectionState.Closed Then
             ' LoadCoursur calls ExecuteReader, which needs an open connection; Fill alone would
             ' open and close it by itself.
