@@ -473,11 +473,6 @@ Public Class Frm_GlobalAdmin
     End Sub
 
 
-    Private Sub ReplaceWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
-        rtb.Text = Replace(rtb.Text, sFindString, sReplaceString, , -1, CompareMethod.Binary)
-
-    End Sub
-
     Private Sub ViaOutlookToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ViaOutlookToolStripMenuItem.Click
         Dim sSql, fileName As String
         Dim MyRecordReader As MySqlDataReader

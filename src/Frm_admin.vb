@@ -261,9 +261,6 @@ Public Class Frm_admin
         MySqlConnection1.Close()
 
     End Sub
-    Private Sub ReplaceWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
-        rtb.Text = Replace(rtb.Text, sFindString, sReplaceString)
-    End Sub
     Private Sub ChangerLeMotDePasseToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChangerLeMotDePasseToolStripMenuItem.Click
         Dim result As Integer = MessageBox.Show("Voulez vous changer votre mot de passe?", "Changer le mot de passe", MessageBoxButtons.YesNo)
         If result = DialogResult.Yes Then

@@ -397,7 +397,7 @@ Module Pass_Generation
     ''' Replaces every case-sensitive occurrence. Setting Text drops any formatting the RichTextBox
     ''' held.
     ''' </summary>
-    Private Sub ReplaceWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
+    Public Sub ReplaceWords(ByVal rtb As RichTextBox, ByVal sFindString As String, ByVal sReplaceString As String)
 
         ' Here, we use the Microsoft.VisualBasic Replace function to
         ' change all occurrences of sFindString into sReplaceString.
